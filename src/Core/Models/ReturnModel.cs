@@ -1,0 +1,11 @@
+using System.ComponentModel.DataAnnotations.Schema;
+
+namespace Core.Models
+{
+    public class ReturnModel
+    {
+        public bool Success { get; set; }
+        public string Message { get; set; }
+        public object Content { get; set; }
+    }
+}
