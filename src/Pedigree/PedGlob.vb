@@ -804,7 +804,7 @@ Module PedGlob
     End Sub
     Public Sub FillProgeny()
         Dim i As Integer
-        Dim temp, N, k As Long
+        Dim temp, N, k, hold As Long
         Dim nextra() As Long
         ReDim nprog(nobs)
         ReDim sex(nobs)
@@ -877,9 +877,9 @@ Module PedGlob
                 Switchh = 0
                 For i = 1 To Limit
                     If nextra(i) > nextra(i + Noffset) Then
-                        temp = nextra(i)
+                        hold = nextra(i)
                         nextra(i) = nextra(i + Noffset)
-                        nextra(i + Noffset) = temp
+                        nextra(i + Noffset) = hold
                         Switchh = i
                     End If
                 Next i
