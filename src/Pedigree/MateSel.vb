@@ -631,7 +631,7 @@ Public Class MateSel
                 notepadProcess.StartInfo.CreateNoWindow = CType(False, Boolean)
                 notepadProcess.StartInfo.UseShellExecute = CType(False, Boolean)
                 notepadProcess.StartInfo.FileName = "notepad.exe"
-                notepadProcess.StartInfo.Arguments = MyOpenFilePath + "OutMatings.txt"
+                notepadProcess.StartInfo.Arguments = """" + MyOpenFilePath + "OutMatings.txt"""
                 notepadProcess.Start()
             Catch errProcess
                 MsgBox("Cannot find Notepad.exe or " + MyOpenFilePath + "OutMatings.txt")

@@ -2611,7 +2611,7 @@ Module PedGlob
             BLUPoutput.StartInfo.CreateNoWindow = False
             BLUPoutput.StartInfo.UseShellExecute = False
             BLUPoutput.StartInfo.FileName = "notepad.exe"
-            BLUPoutput.StartInfo.Arguments = MyPath & "blup.out"
+            BLUPoutput.StartInfo.Arguments = """" & MyPath & "blup.out"""
             BLUPoutput.Start()
             BLUPoutput.WaitForExit()
         End If

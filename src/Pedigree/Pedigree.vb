@@ -516,7 +516,7 @@ L0:
         proc.StartInfo.CreateNoWindow = False
         proc.StartInfo.UseShellExecute = False
         proc.StartInfo.FileName = "notepad.exe"
-        proc.StartInfo.Arguments = Openedfile
+        proc.StartInfo.Arguments = """" & Openedfile & """"
         proc.Start()
 
         Application.DoEvents()
