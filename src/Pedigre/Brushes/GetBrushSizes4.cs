@@ -4,7 +4,7 @@ using System.Drawing;
 
 namespace Pedigre.Brushes
 {
-    public class GetBrushSizes4 : Pedigre.IBrushModel
+    public class GetBrushSizes4 : IBrushModel
     {
         public bool BaslikBold => false;
         public BrushModel GetPhone()

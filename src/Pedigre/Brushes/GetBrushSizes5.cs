@@ -1,4 +1,3 @@
-using Pedigre.Helpers;
 using Pedigre.Models;
 using System.Collections.Generic;
 using System.Drawing;
