@@ -35,11 +35,9 @@ Public Class ColourPicker
     End Property
 
     Private Sub btnPickColour_Click(sender As System.Object, e As System.EventArgs) Handles btnPickColour.Click
-        ' Seeding the dialog with the current colour means a cancelled dialog returns it
-        ' unchanged, so no event is raised.
+        ' Seeding the dialog with the current colour means an unchanged OK raises no event.
         colourDlg.Color = picBox.BackColor
-        colourDlg.ShowDialog()
-        If picBox.BackColor <> colourDlg.Color Then
+        If colourDlg.ShowDialog() = DialogResult.OK And picBox.BackColor <> colourDlg.Color Then
             picBox.BackColor = colourDlg.Color
             RaiseEvent ColourChanged()
         End If

@@ -69,12 +69,12 @@ Public Class FieldChooser
 
         Dim I As Integer
 
-        NumFieldsShown = CInt(clbFields.CheckedItems.Count)
         ' If nothing is ticked, beep and stop before FieldShown or the layout is touched.
-        If NumFieldsShown = 0 Then
+        If clbFields.CheckedItems.Count = 0 Then
             Beep()
             Exit Sub
         End If
+        NumFieldsShown = CInt(clbFields.CheckedItems.Count)
 
         For I = 1 To NumFieldsShown
             ' CheckedIndices come in list order, so fields are shown in list order, not click

@@ -4,7 +4,7 @@ Public Class FieldKey
     Private BitmapKey As Bitmap
     Private GraphKey As Graphics
 
-    Public Sub FieldKey_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Public Sub FieldKey_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         FillKey()
     End Sub
 
@@ -32,7 +32,7 @@ Public Class FieldKey
     End Sub
 
     Private Sub FieldKey_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
-        ' Repaints are drawn from the kept bitmap, which Load has already filled.
+        ' Repaints are drawn from the kept bitmap, which each showing refills.
         e.Graphics.DrawImage(BitmapKey, 0, 0)
     End Sub
 

@@ -102,6 +102,7 @@ Public Class PedBLUP
             PedGlob.FixedArray.RemoveSpecificCheckBox(i)
             PedGlob.CovarArray.RemoveSpecificCheckBox(i)
         Next
+        If e.CloseReason = CloseReason.UserClosing Then e.Cancel = True
 
     End Sub
 

@@ -386,6 +386,7 @@ Public Class PedColour
 
             xmldoc.AppendChild(xroot)
             xmldoc.Save(_xmlFile)
+            _xmlDoc = Nothing
 
         End If
 

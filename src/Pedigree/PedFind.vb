@@ -154,7 +154,7 @@ Public Class PedFind
                       For line = 1 To nobs
                           ' Val reads only the leading number of a record, so "12ab" counts as 12
                           ' and text with no leading number counts as 0.
-                          If Math.Abs(val(Record(line, field)) - fSearchValue) < fdiff Then hit(line) = hit(line) + 1
+                          If Math.Abs(val(Record(line, field)) - fSearchValue) <= fdiff Then hit(line) = hit(line) + 1
                       Next line
 
                 End If
@@ -177,8 +177,8 @@ Public Class PedFind
         Dim field as integer
         Dim StartString as String
         Dim EndString as String
-        Dim fStartVal as Single
-        Dim fEndVal as single
+        Dim fStartVal as Double
+        Dim fEndVal as Double
 
         ' Initialize hits
         For line = 1 To nobs
@@ -334,9 +334,10 @@ Public Class PedFind
     Private Sub btExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btExit.Click
     ' =======================================================================================================
         clbResults.Items.Clear()
+        nHits = 0
         gbResults.Text = "Results"
         ' The form is hidden, not closed, so it can be shown again.
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
 
     End Sub
 
