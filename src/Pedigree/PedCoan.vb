@@ -123,10 +123,6 @@ Public Class PedCoan
 
     End Sub
 
-    Private Sub PedCoan_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        MemUseLostFocus()
-    End Sub
-
     Private Sub cmdView_Click(ByVal sender As System.Object, _
     ByVal e As System.EventArgs) Handles cmdView.Click
         Dim newProcess As New System.Diagnostics.Process()
@@ -147,7 +143,7 @@ Public Class PedCoan
     Private Sub MemUse_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MemUse.LostFocus
         MemUseLostFocus()
     End Sub
-    Private Sub MemUseLostFocus()
+    Friend Sub MemUseLostFocus()
 
         Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         Calls.Text = "Setting up memory ..."

@@ -2577,6 +2577,7 @@ Module PedGlob
                 If inbonly = 0 And CovarArray.IsChecked(j) = True Then
                     If DataType(ipt) = "A" Then
                         Cursor.Current = Cursors.Default
+                        FileClose(7)
                         MsgBox("There are non-numeric entries for covariable " & FieldName(ipt) & ".  Please fix and re-run")
                         Exit Sub
                     End If
@@ -2586,7 +2587,7 @@ Module PedGlob
                         record_id(i) = MissTrait
                         Print(7, 0)
                     Else
-                        Print(7, Val(Record(i, ipt)))
+                        Print(7, " ", Val(Record(i, ipt)))
                     End If
                 End If
             Next j

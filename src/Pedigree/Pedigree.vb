@@ -834,6 +834,7 @@ L0:
         End If
 
         PedCoan.Show()
+        PedCoan.MemUseLostFocus()
 
     End Sub
 

@@ -10,7 +10,7 @@ Public Class LoadTests
     ''' main form's Load does (without showing the form and its font-scale message).
     ''' </summary>
     Friend Shared Sub LoadPedigree(ByVal file As String)
-        MyPath = AppDomain.CurrentDomain.BaseDirectory
+        MyPath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c) & "/"
         MyOpenFilePath = MyPath
         OpenedFile = Path.Combine(MyPath, file)
         BitmapPed = New Bitmap(800, 600)
@@ -23,7 +23,7 @@ Public Class LoadTests
         ProcessPedFile(0)
     End Sub
 
-    Private Shared Function Seq(ByVal name As String) As Integer
+    Friend Shared Function Seq(ByVal name As String) As Integer
         Return Array.IndexOf(ID, name, 1)
     End Function
 

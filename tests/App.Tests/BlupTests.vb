@@ -1,0 +1,75 @@
+Imports Pedigree.PedGlob
+
+''' <summary>
+''' Inbreeding, BLUP and coancestry on the worked examples of the BLUP library's contract, through
+''' the program's own menu commands and screens (the BLUP library is the stand-in in stubs/blupramf).
+''' </summary>
+Public Class BlupTests
+
+    Private Shared Function Field(ByVal name As String) As Integer
+        Return Array.IndexOf(FieldName, name, 1)
+    End Function
+
+    <Fact>
+    Public Sub InbreedingCoefficientsFillTheInbreedingField()
+        LoadTests.LoadPedigree("data/inbred.ped")
+        AutoRefresh = True ' as the main form's Load sets it (off, a message box says nothing is shown)
+        My.Forms.Pedigree.InbreedingCoefficientsToolStripMenuItem.PerformClick()
+
+        Dim expected() As Double = {0, 0, 0, 0, 1 / 4, 1 / 4, 3 / 8, 1 / 4, 3 / 8, 7 / 16}
+        For k As Integer = 1 To 10
+            Assert.Equal(expected(k - 1), Val(Record(LoadTests.Seq(CStr(k)), InbField)), 5)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The fixed effect (one class) and the covariable (a constant -1.5, which must not stick to the
+    ''' class text before it in blup.tmp) are absorbed by the mean, so the EBVs are those of the
+    ''' worked example; animals 1 and 7 have no record.
+    ''' </summary>
+    <Fact>
+    Public Sub BlupWithFixedEffectAndCovariableAddsTheEbvField()
+        LoadTests.LoadPedigree("data/blup.ped")
+        My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
+        Dim blup As Pedigree.PedBLUP = My.Forms.PedBLUP
+        TraitArray(Field("Weight") - 4).Checked = True
+        FixedArray(Field("Herd") - 4).Checked = True
+        CovarArray(Field("Age") - 4).Checked = True
+        blup.TextHeritability.Text = "0.5"
+        blup.ViewOutput.Checked = False
+        blup.ButOK.PerformClick()
+
+        Dim ebv As Integer = Field("EBV_Weight")
+        Assert.Equal(NumFields, ebv)
+        Dim expected() As Double = {17 / 29, -50 / 87, 37 / 58, -5 / 174, 8 / 29, 83 / 87, 107 / 174}
+        For k As Integer = 1 To 7
+            Assert.Equal(expected(k - 1), Val(Record(LoadTests.Seq(CStr(k)), ebv)), 5)
+        Next
+        Assert.Equal(0.25, Val(Record(LoadTests.Seq("6"), InbField)), 5)
+        Assert.Equal(0.125, Val(Record(LoadTests.Seq("7"), InbField)), 5)
+    End Sub
+
+    Private Shared Function Coancestry(ByVal coan As Pedigree.PedCoan, ByVal a As String, ByVal b As String) As Double
+        coan.txtIndex1.Text = Str(LoadTests.Seq(a))
+        coan.txtIndex2.Text = Str(LoadTests.Seq(b))
+        coan.cmdCalc.PerformClick()
+        Return Val(Mid(coan.Coan_result.Text, 12))
+    End Function
+
+    ''' <summary>
+    ''' Full sibs of inbred full-sib parents (0.375) and an animal with itself ((1 + F) / 2), then
+    ''' again after Close and opening the screen again.
+    ''' </summary>
+    <Fact>
+    Public Sub CoancestryScreenCalculatesAgainAfterCloseAndReopen()
+        LoadTests.LoadPedigree("data/inbred.ped")
+        My.Forms.Pedigree.CoancestryToolStripMenuItem.PerformClick()
+        Dim coan As Pedigree.PedCoan = My.Forms.PedCoan
+        Assert.Equal(0.375, Coancestry(coan, "5", "6"), 5)
+        Assert.Equal(23 / 32, Coancestry(coan, "10", "10"), 5)
+        coan.cmdClose.PerformClick()
+        My.Forms.Pedigree.CoancestryToolStripMenuItem.PerformClick()
+        Assert.Equal(0.375, Coancestry(coan, "5", "6"), 5)
+        coan.cmdClose.PerformClick()
+    End Sub
+End Class
