@@ -30,6 +30,9 @@ Public Class MateSelTests
         Assert.Contains("MateSel run completed", screen.lbConsole.Items.Cast(Of String))
         CloseConverge = True
         screen.Close()
+        For Each f As String In {"ConsoleLine.txt", "Update.txt"} ' the screen runs the library in the program's folder
+            File.Delete(f)
+        Next
 
         Assert.Equal(4, Matings)
         Dim dams As New List(Of String)
