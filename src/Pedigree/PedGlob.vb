@@ -930,7 +930,7 @@ Module PedGlob
         ' allowed for individuals with exactly one progeny.
         For i = 1 To nobs
             If ShowMe(i) = 0 And Not nprog(i) = 1 Then
-                ShowMe(i) = 1
+                ShowMe(i) = 1 : HoldShowMe(i) = 1
                 MsgBox(ID(i) & ": ShowMe value set to 1 as it does not have exactly one progeny")
             End If
         Next i
@@ -1568,8 +1568,8 @@ Module PedGlob
     ''' </summary>
     Public Sub SwapParents()
         Dim ai, ak, j, i, iadd, ncycle, oldi, oldj, ti As Integer
-        Dim tempshift(posxMax) As Single
-        Dim lastchanged, m, startx, endx, d, t As Integer
+        Dim tempshift(posxMax), d As Single
+        Dim lastchanged, m, startx, endx, t As Integer
 
         If nobs = 0 Then
             Beep()
@@ -1901,7 +1901,7 @@ Module PedGlob
 
             For jh = 0 To posyMax
 
-                j0 = pxmax(jh) \ 2
+                j0 = (pxmax(jh) + 1) \ 2
 
                 Do While j0 > 0
 
@@ -1931,7 +1931,7 @@ Module PedGlob
 
             For jh = 0 To posyMax
 
-                j0 = pxmax(jh) \ 2
+                j0 = (pxmax(jh) + 1) \ 2
                 Do While j0 > 0
 
                     Limit = pxmax(jh) - j0
@@ -2388,13 +2388,13 @@ Module PedGlob
                 HoldStr = HoldStr & vbTab & "(excludes bisexuals)"
             End If
             PedStats.lbStats.Items.Add(HoldStr)
-            HoldStr = "Total number of fathers   " & vbTab & vbTab & Str(nsires + nBiSexuals)
+            HoldStr = "Total number of fathers   " & vbTab & vbTab & Str(nsires)
             If nBiSexuals > 0 Then
                 HoldStr = HoldStr & vbTab & "(includes bisexuals)"
             End If
             PedStats.lbStats.Items.Add(HoldStr)
 
-            HoldStr = "Total number of mothers   " & vbTab & vbTab & Str(ndams + nBiSexuals)
+            HoldStr = "Total number of mothers   " & vbTab & vbTab & Str(ndams)
             If nBiSexuals > 0 Then
                 HoldStr = HoldStr & vbTab & "(includes bisexuals)"
             End If

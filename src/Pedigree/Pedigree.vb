@@ -414,7 +414,7 @@ L0:
         ElseIf PedShown = "part" Then
 
             Displaymode = "all"
-            ZoomOut(0)
+            ZoomOut(1)
 
             ' Shift is read from CurrentKeyPressed, so it depends on the form's key tracking
             ' rather than ModifierKeys.
@@ -589,6 +589,7 @@ L0:
 
     Private Sub AllRelativesCtrlShiftRightToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllRelativesCtrlShiftRightToolStripMenuItem.Click
         Displaymode = "AllRels"         'includes all members of common families - lateral and vertical
+        RelDegrees = -1
         PartPedigree()
     End Sub
 
@@ -979,9 +980,9 @@ L0:
     End Sub
 
     Private Sub SaveBitmapFilecsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBitmapFilecsvToolStripMenuItem.Click
-        ' "herd.ped" becomes "herd.bmp". The image is whatever BitmapPed holds now, including any
-        ' zoom box.
-        BitmapPed.Save(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp")
+        ' "herd.ped" becomes "herd.bmp", written with the system's path separator. The image is
+        ' whatever BitmapPed holds now, including any zoom box.
+        BitmapPed.Save(Replace(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp", "\", IO.Path.DirectorySeparatorChar))
         MsgBox(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp  saved")
     End Sub
 

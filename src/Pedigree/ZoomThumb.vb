@@ -70,8 +70,8 @@ Public Class ZoomThumb
         'now calc new actual coord
         x1 = x1n + (x2n - x1n) * x1t / (Me.Width - ThumbTrimX) 'bad arguments: PedGlob.x1t has to be 0 to (Me.Width - ThumbTrimX) in original non-trimmed thumb
         x2 = x1n + (x2n - x1n) * x2t / (Me.Width - ThumbTrimX)
-        y1 = y1n + (y2n - y1n) * ((Me.Height - ThumbTrimY) - y2t) \ ((Me.Height - ThumbTrimY))
-        y2 = y1n + (y2n - y1n) * ((Me.Height - ThumbTrimY) - y1t) \ ((Me.Height - ThumbTrimY))
+        y1 = y1n + (y2n - y1n) * ((Me.Height - ThumbTrimY) - y2t) / ((Me.Height - ThumbTrimY))
+        y2 = y1n + (y2n - y1n) * ((Me.Height - ThumbTrimY) - y1t) / ((Me.Height - ThumbTrimY))
 
         'zoom 
         PicScale(x1, y1, x2, y2)

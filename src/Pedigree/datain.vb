@@ -1054,16 +1054,14 @@ found6:
             l = famsize(i) - maxint * k
             ' Only offspring with both parents known count toward a full-sib family, and a run of
             ' equal keys is one family.
-            If k <> 0 And l <> 0 Then
-                If famsize(i) = famsize(i - 1) Then
-                    mates = mates + 1
-                Else
-                    If mates > maxmates Then
-                        maxmates = mates
-                        famnum = famsize(i - 1)
-                    End If
-                    mates = 1
+            If famsize(i) = famsize(i - 1) And k <> 0 And l <> 0 Then
+                mates = mates + 1
+            Else
+                If mates > maxmates Then
+                    maxmates = mates
+                    famnum = famsize(i - 1)
                 End If
+                mates = 1
             End If
         Next i
         ' The last run has no following key to close it, so it is checked after the loop.
