@@ -6,10 +6,6 @@ Imports Pedigree.PedGlob
 ''' </summary>
 Public Class BlupTests
 
-    Private Shared Function Field(ByVal name As String) As Integer
-        Return Array.IndexOf(FieldName, name, 1)
-    End Function
-
     <Fact>
     Public Sub InbreedingCoefficientsFillTheInbreedingField()
         LoadTests.LoadPedigree("data/inbred.ped")
@@ -32,14 +28,14 @@ Public Class BlupTests
         LoadTests.LoadPedigree("data/blup.ped")
         My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
         Dim blup As Pedigree.PedBLUP = My.Forms.PedBLUP
-        TraitArray(Field("Weight") - 4).Checked = True
-        FixedArray(Field("Herd") - 4).Checked = True
-        CovarArray(Field("Age") - 4).Checked = True
+        TraitArray(LoadTests.Field("Weight") - 4).Checked = True
+        FixedArray(LoadTests.Field("Herd") - 4).Checked = True
+        CovarArray(LoadTests.Field("Age") - 4).Checked = True
         blup.TextHeritability.Text = "0.5"
         blup.ViewOutput.Checked = False
         blup.ButOK.PerformClick()
 
-        Dim ebv As Integer = Field("EBV_Weight")
+        Dim ebv As Integer = LoadTests.Field("EBV_Weight")
         Assert.Equal(NumFields, ebv)
         Dim expected() As Double = {17 / 29, -50 / 87, 37 / 58, -5 / 174, 8 / 29, 83 / 87, 107 / 174}
         For k As Integer = 1 To 7

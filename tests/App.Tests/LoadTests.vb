@@ -27,6 +27,10 @@ Public Class LoadTests
         Return Array.IndexOf(ID, name, 1)
     End Function
 
+    Friend Shared Function Field(ByVal name As String) As Integer
+        Return Array.IndexOf(FieldName, name, 1)
+    End Function
+
     <Fact>
     Public Sub ExamplePedigreeLoadsWithParentsProgenyAndTiers()
         LoadPedigree("sheep.ped")

@@ -2,17 +2,13 @@ Imports Pedigree.PedGlob
 
 Public Class MainWindowTests
 
-    Private Shared Function FieldNumber(ByVal name As String) As Integer
-        Return Array.IndexOf(FieldName, name, 1)
-    End Function
-
     ''' <summary>Sort left to right orders every tier, the tier of two (G2, G1) included, by a
     ''' numeric and by a text field.</summary>
     <Fact>
     Public Sub SortLeftToRightOrdersEachTierByTheShownField()
         LoadTests.LoadPedigree("data/flock.ped")
         For Each field As String In New String() {"Weight", "Breed"}
-            FieldShown(1) = FieldNumber(field)
+            FieldShown(1) = LoadTests.Field(field)
             ShellSort()
             For jh As Integer = 0 To posyMax
                 For i As Integer = 1 To pxmax(jh)
