@@ -8,7 +8,8 @@ public class StorageTests
     [Fact]
     public void PigeonsAreAddedUpdatedFoundRemovedAndCleared()
     {
-        var db = new PigeonDatabase(Path.GetTempFileName());
+        var file = Path.GetTempFileName();
+        var db = new PigeonDatabase(file);
         var a = new Pigeon { BrandNumber = "A1", Year = "2021" };
         db.Add(a);
         db.Add(new Pigeon { BrandNumber = "B2", Year = "2022" });
@@ -24,6 +25,7 @@ public class StorageTests
         Assert.Equal("B2", db.GetList().Single().BrandNumber);
         db.Clear();
         Assert.Empty(db.GetList());
+        File.Delete(file);
     }
 
     [Fact]
@@ -45,5 +47,6 @@ public class StorageTests
         db.Clear();
         Assert.Empty(db.GetList());
         Assert.Single(new PigeonDatabase(file).GetList());
+        File.Delete(file);
     }
 }
