@@ -4,7 +4,7 @@
 # holds a backslash as given, so the file goes to it as an absolute path written with backslashes.
 here=$(cd "$(dirname "$0")" && pwd)
 if [ -n "$1" ]; then
-  file=$(realpath "$1") || exit 1
+  file=$(realpath -e "$1") || exit 1
   set -- "${file//\//\\}" "${@:2}"
 fi
 cd "$here/src/bin/Debug/net48" || exit 1

@@ -353,6 +353,7 @@ Public Class PedFind
 
             ' Show those selected on the graph of current pedigree
             GraphPed.Clear(Pedigree.PedPic.BackColor)    ' erase graph
+            ReDim ReloadFlag(nobs)    ' a fresh selection
             ' Marriage lines stay off while the several partial pedigrees are drawn and are turned
             ' back on after the loop.
             HoldingNow = True    ' Don't draw marriage lines

@@ -62,7 +62,7 @@ Module PedGlob
     Public PrinterOK As Integer
     Public Holding As Boolean
     Public HoldingNow As Boolean
-    Public Prod_name As String
+    Public Prod_name As String = "Pedigree"
     Public Printing As Integer
 
     Public minrec() As Single
@@ -781,6 +781,10 @@ Module PedGlob
                     Record(newi, j) = Record(i, j)
                 Next j
                 ShowMe(newi) = ShowMe(i)
+                HoldShowMe(newi) = HoldShowMe(i)
+                If UseTierCrit Then TierCrit(newi) = TierCrit(i)
+                If UseSireNote Then SireNote(newi) = SireNote(i) : ShowSireNote(newi) = ShowSireNote(i)
+                If UseDamNote Then DamNote(newi) = DamNote(i) : ShowDamNote(newi) = ShowDamNote(i)
             Else
                 temp(i) = 0
             End If

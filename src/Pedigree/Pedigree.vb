@@ -203,7 +203,7 @@ Public Class Pedigree
         End If
 
         'Call the showDialog method to show the dialog box.
-        OpenPedDialog.ShowDialog()
+        If OpenPedDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         'Define a string variable to store the file name.
         Dim strFilename As String
@@ -251,15 +251,12 @@ Public Class Pedigree
         If ZoomThumb.Visible Then ZoomThumb.Hide()
     End Sub
 
-    ''' <summary>
-    ''' The dialog result is not checked; ScreenFont is read back from the dialog either way.
-    ''' </summary>
     Public Sub FontScreenEdit()
         'we use this one place ONLY, because we have two buttons and two menu items calling it !
 
         FontScreenDialog.Font = ScreenFont
         FontScreenDialog.ShowColor = True
-        FontScreenDialog.ShowDialog()
+        If FontScreenDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         ScreenFont = FontScreenDialog.Font
         ' CInt rounds halves to even, so 8.5 becomes 8 and 9.5 becomes 10.
@@ -983,7 +980,7 @@ L0:
     Private Sub SaveBitmapFilecsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBitmapFilecsvToolStripMenuItem.Click
         ' "herd.ped" becomes "herd.bmp", written with the system's path separator. The image is
         ' whatever BitmapPed holds now, including any zoom box.
-        BitmapPed.Save(Replace(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp", "\", IO.Path.DirectorySeparatorChar))
+        BitmapPed.Save(Replace(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp", "\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Bmp)
         MsgBox(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp  saved")
     End Sub
 

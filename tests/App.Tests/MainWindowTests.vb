@@ -56,4 +56,24 @@ Public Class MainWindowTests
         Assert.Equal("SeqID, SeqSire, SeqDam, ID, Weight, Score, Breed, Inbreeding", csv(0))
         Assert.Contains(" 11,  5,  10, G2, 70, 2.0, Alpha, 0", csv)
     End Sub
+
+    ''' <summary>The ancestors of C1, optimised (reload), drop X1 and X2: tiers, notes and the
+    ''' hidden B1 move with their animals to the new numbers.</summary>
+    <Fact>
+    Public Sub OptimisedPartPedigreeKeepsTiersAndNotesWithTheirAnimals()
+        LoadTests.LoadPedigree("data/tiers.ped")
+        HoldingNow = False
+        Displaymode = "Ancestors"
+        Proband = LoadTests.Seq("C1")
+        PartPedigree()
+        CheckTests.CloseMessageBoxes(AddressOf reload)
+
+        Assert.Equal(5, nobs)
+        For i As Integer = 1 To nobs
+            Assert.Equal(CInt(Record(i, LoadTests.Field("TierInfo"))), TierCrit(i))
+            Assert.Equal(Record(i, LoadTests.Field("SireNote")), SireNote(i))
+            Assert.Equal(Record(i, LoadTests.Field("DamNote")) <> ".", ShowDamNote(i))
+            Assert.Equal(CInt(Record(i, LoadTests.Field("ShowMe"))), HoldShowMe(i))
+        Next
+    End Sub
 End Class
