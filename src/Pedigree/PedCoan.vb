@@ -175,6 +175,7 @@ Public Class PedCoan
         If txtIndex1.Text = "" Then Exit Sub
         If Val(txtIndex1.Text) > nobs Then
             MsgBox("Index value out of range", MsgBoxStyle.Exclamation, "Error")
+            txtIndex1.Text = ""
             Exit Sub
         End If
 
@@ -195,6 +196,7 @@ Public Class PedCoan
 
         If Val(txtIndex2.Text) > nobs Then
             MsgBox("Index value out of range", MsgBoxStyle.Exclamation, "Error")
+            txtIndex2.Text = ""
             Exit Sub
         End If
 
@@ -225,6 +227,7 @@ Public Class PedCoan
         Next
 
         MsgBox("Sorry, cannot find '" & Trim(txtName1.Text) & "'", MsgBoxStyle.Exclamation, "Error")
+        txtIndex1.Text = ""
 
     End Sub
 
@@ -241,6 +244,7 @@ Public Class PedCoan
         Next
 
         MsgBox("Sorry, cannot find '" & Trim(txtName2.Text) & "'", MsgBoxStyle.Exclamation, "Error")
+        txtIndex2.Text = ""
 
     End Sub
 End Class

@@ -450,6 +450,7 @@ Module PedGlob
         End If
 
         FillProgeny()  'module pedglob
+        If PedCoan.Visible Then PedCoan.MemUseLostFocus()
         If ReReading = 0 Then
             ' MyBrush is indexed by individual and by shown-field slot, not by field number.
             ReDim FieldShown(NumFields)

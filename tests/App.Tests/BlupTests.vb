@@ -68,4 +68,20 @@ Public Class BlupTests
         Assert.Equal(0.375, Coancestry(coan, "5", "6"), 5)
         coan.cmdClose.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' With the screen left open, the next file loaded gets its own values: 5 and 6 are full sibs
+    ''' (0.375) in inbred.ped, but in blup.ped 5 is a half sib of both of 6's parents (0.125).
+    ''' </summary>
+    <Fact>
+    Public Sub CoancestryScreenLeftOpenCalculatesForTheNextFileLoaded()
+        LoadTests.LoadPedigree("data/inbred.ped")
+        My.Forms.Pedigree.CoancestryToolStripMenuItem.PerformClick()
+        Dim coan As Pedigree.PedCoan = My.Forms.PedCoan
+        coan.cmdCalc.Focus() ' as a click on Calculate does; leaving Memory use sets the table up
+        Assert.Equal(0.375, Coancestry(coan, "5", "6"), 5)
+        LoadTests.LoadPedigree("data/blup.ped")
+        Assert.Equal(0.125, Coancestry(coan, "5", "6"), 5)
+        coan.cmdClose.PerformClick()
+    End Sub
 End Class
