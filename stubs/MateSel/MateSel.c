@@ -35,6 +35,7 @@ static double now(void) { struct timespec t; clock_gettime(CLOCK_MONOTONIC, &t);
 static int rnd(int n) { rs ^= rs << 13; rs ^= rs >> 7; rs ^= rs << 17; return (int)(rs % n); }
 static int ok(int s, int d) { return !ip[7] || grp[cid[s]] == grp[cid[d]]; }
 static int atleast1(int n) { return n < 1 ? 1 : n; }
+static int fit7(int n) { return n > 9999999 ? 9999999 : n; } /* a counter in its %7d field */
 
 /* One line to the screen: through ConsoleLine.txt and the callback, or to stdout. */
 static void say(const char *fmt, ...)
@@ -339,7 +340,7 @@ static void writeout(void)
 
 static void plot(void)
 {
-    say(" plotpoint %7d%7d%12.6f%12.6f%20.8f%10.6f%10.6f", allgen, gen, P[0]->xG, P[0]->C,
+    say(" plotpoint %7d%7d%12.6f%12.6f%20.8f%10.6f%10.6f", fit7(allgen), fit7(gen), P[0]->xG, P[0]->C,
         P[0]->fit, P[0]->Fbar, P[0]->Fmax);
 }
 
@@ -401,7 +402,7 @@ void EvolAlgMScall_(cb_t f)
         generation();
         gen++; allgen++;
         if (P[0]->fit > best) { best = P[0]->fit; changed = gen; plot(); }
-        else if (gen % 10 == 0) say(" later_gen %7d%7d", allgen, gen);
+        else if (gen % 10 == 0) say(" later_gen %7d%7d", fit7(allgen), fit7(gen));
         else if (now() - last >= 1) say(" Generation %d", gen);
         if (!invoke && (gen >= atleast1(ip[4]) || (gen >= ip[3] && gen - changed >= atleast1(ip[2])))) break;
     }

@@ -161,6 +161,13 @@ void blupramf(void)
         if (s[i] && s[i] == d[i]) ainv[s[i]] += dl / 2;
     }
     for (int i = 1; i <= n; i++) e[i] = rec[i] ? y[i] : 0;
+    /* Each covariable is centred over the records (its average kept in row 0 of x, which is
+       unused), so that it does not compete with the mean; the mean printed is for x as given. */
+    for (int c = 0; c < ncov; c++) {
+        for (int i = 1; i <= n; i++)
+            if (rec[i]) x[c] += x[i * ncov + c] / nrec;
+        for (int i = 1; i <= n; i++) x[i * ncov + c] -= x[c];
+    }
 
     /* Gauss-Seidel, with e the residuals of the records, until the relative change is below 1e-10.
        The first class of each fixed effect is set to 0; the classes of one effect share no record,
@@ -208,6 +215,7 @@ void blupramf(void)
     fprintf(out, "Animals %d, records used %d, fixed effects %d, covariables %d\n", n, inbonly ? 0 : nrec, nfix, ncov);
     if (!inbonly) {
         fprintf(out, "Variance ratio %g, rounds of iteration %d\n", lambda, rounds);
+        for (int c = 0; c < ncov; c++) sol[0] -= b[c] * x[c];
         fprintf(out, "Solutions:\n%14.6f  mean\n", sol[0]);
         for (int k = 1; k < ne; k++)
             for (int l = 0; l < nlev[k]; l++)

@@ -45,6 +45,29 @@ Public Class BlupTests
         Assert.Equal(0.125, Val(Record(LoadTests.Seq("7"), InbField)), 5)
     End Sub
 
+    ''' <summary>
+    ''' Adding 1000 to the covariable moves only the mean: every EBV stays as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub BlupWithCovariableShiftedBy1000GivesTheSameEbvs()
+        LoadTests.LoadPedigree("data/flock.ped")
+        Dim score As Integer = LoadTests.Field("Score")
+        For shift As Integer = 0 To 1000 Step 1000
+            For i As Integer = 1 To nobs
+                Record(i, score) = Str(Val(Record(i, score)) + shift)
+            Next
+            My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
+            TraitArray(LoadTests.Field("Weight") - 4).Checked = True
+            CovarArray(score - 4).Checked = True
+            My.Forms.PedBLUP.TextHeritability.Text = "0.5"
+            My.Forms.PedBLUP.ViewOutput.Checked = False
+            My.Forms.PedBLUP.ButOK.PerformClick()
+        Next
+        For i As Integer = 1 To nobs
+            Assert.Equal(Val(Record(i, NumFields - 1)), Val(Record(i, NumFields)), 5)
+        Next
+    End Sub
+
     Private Shared Function Coancestry(ByVal coan As Pedigree.PedCoan, ByVal a As String, ByVal b As String) As Double
         coan.txtIndex1.Text = Str(LoadTests.Seq(a))
         coan.txtIndex2.Text = Str(LoadTests.Seq(b))
