@@ -19,6 +19,19 @@ Public Class BlupTests
     End Sub
 
     ''' <summary>
+    ''' Tools > Run BLUP analysis on Weight, heritability 0.5, with the covariable and fixed effect given.
+    ''' </summary>
+    Private Shared Sub RunBlup(ByVal covariable As Integer, Optional ByVal fixedEffect As Integer = 0)
+        My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
+        TraitArray(LoadTests.Field("Weight") - 4).Checked = True
+        If fixedEffect > 0 Then FixedArray(fixedEffect - 4).Checked = True
+        CovarArray(covariable - 4).Checked = True
+        My.Forms.PedBLUP.TextHeritability.Text = "0.5"
+        My.Forms.PedBLUP.ViewOutput.Checked = False
+        My.Forms.PedBLUP.ButOK.PerformClick()
+    End Sub
+
+    ''' <summary>
     ''' The fixed effect (one class) and the covariable (a constant -1.5, which must not stick to the
     ''' class text before it in blup.tmp) are absorbed by the mean, so the EBVs are those of the
     ''' worked example; animals 1 and 7 have no record.
@@ -26,14 +39,7 @@ Public Class BlupTests
     <Fact>
     Public Sub BlupWithFixedEffectAndCovariableAddsTheEbvField()
         LoadTests.LoadPedigree("data/blup.ped")
-        My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
-        Dim blup As Pedigree.PedBLUP = My.Forms.PedBLUP
-        TraitArray(LoadTests.Field("Weight") - 4).Checked = True
-        FixedArray(LoadTests.Field("Herd") - 4).Checked = True
-        CovarArray(LoadTests.Field("Age") - 4).Checked = True
-        blup.TextHeritability.Text = "0.5"
-        blup.ViewOutput.Checked = False
-        blup.ButOK.PerformClick()
+        RunBlup(LoadTests.Field("Age"), LoadTests.Field("Herd"))
 
         Dim ebv As Integer = LoadTests.Field("EBV_Weight")
         Assert.Equal(NumFields, ebv)
@@ -56,12 +62,7 @@ Public Class BlupTests
             For i As Integer = 1 To nobs
                 Record(i, score) = Str(Val(Record(i, score)) + shift)
             Next
-            My.Forms.Pedigree.RunBLUPAnalysisToolStripMenuItem.PerformClick()
-            TraitArray(LoadTests.Field("Weight") - 4).Checked = True
-            CovarArray(score - 4).Checked = True
-            My.Forms.PedBLUP.TextHeritability.Text = "0.5"
-            My.Forms.PedBLUP.ViewOutput.Checked = False
-            My.Forms.PedBLUP.ButOK.PerformClick()
+            RunBlup(score)
         Next
         For i As Integer = 1 To nobs
             Assert.Equal(Val(Record(i, NumFields - 1)), Val(Record(i, NumFields)), 5)
