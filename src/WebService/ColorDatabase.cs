@@ -22,15 +22,18 @@ namespace WebService {
             this.AuthenticationCode = AuthenticationCode;
         }
 
-        public async Task Clear() {
+        public async Task<bool> Clear() {
             try {
                 var client = new RestClient(Core.Constants.ApiEndpoint) { Authenticator = new RestSharp.Authenticators.HttpBasicAuthenticator(Phone, Password) };
                 client.AddDefaultHeader("Token", Core.Constants.Token);
                 client.AddDefaultHeader("AuthenticationType", AuthenticationType);
                 client.AddDefaultHeader("AuthenticationCode", AuthenticationCode);
                 var request = new RestRequest(middleware + "clear", Method.POST);
-                await client.ExecuteAsync(request);
-            } catch (Exception ex) { }
+                var result = await client.ExecuteAsync(request);
+                return result.IsSuccessful;
+            } catch (Exception ex) {
+                return false;
+            }
         }
 
         public async Task<Color[]> GetList() {
@@ -53,7 +56,7 @@ namespace WebService {
             }
         }
 
-        public async Task Add(Color entity) {
+        public async Task<bool> Add(Color entity) {
             try {
                 var client = new RestClient(Core.Constants.ApiEndpoint) { Authenticator = new RestSharp.Authenticators.HttpBasicAuthenticator(Phone, Password) };
                 client.AddDefaultHeader("Token", Core.Constants.Token);
@@ -62,11 +65,13 @@ namespace WebService {
                 var request = new RestRequest(middleware + "add", Method.POST);
                 request.AddParameter("application/json", JsonConvert.SerializeObject(entity), ParameterType.RequestBody);
                 var result = await client.ExecuteAsync(request);
-                var s = result.IsSuccessful;
-            } catch (Exception ex) { }
+                return result.IsSuccessful;
+            } catch (Exception ex) {
+                return false;
+            }
         }
 
-        public async Task AddIfAnyNew(string[] Colors) {
+        public async Task<bool> AddIfAnyNew(string[] Colors) {
             try {
                 var client = new RestClient(Core.Constants.ApiEndpoint) { Authenticator = new RestSharp.Authenticators.HttpBasicAuthenticator(Phone, Password) };
                 client.AddDefaultHeader("Token", Core.Constants.Token);
@@ -75,8 +80,10 @@ namespace WebService {
                 var request = new RestRequest(middleware + "AddIfAnyNew", Method.POST);
                 request.AddParameter("application/json", JsonConvert.SerializeObject(Colors), ParameterType.RequestBody);
                 var result = await client.ExecuteAsync(request);
-                var s = result.IsSuccessful;
-            } catch (Exception ex) { }
+                return result.IsSuccessful;
+            } catch (Exception ex) {
+                return false;
+            }
         }
         public async Task<Color> Get(Expression<Func<Color, bool>> filter) {
             try {
@@ -93,10 +100,12 @@ namespace WebService {
                     if (modelResult.Success) {
                         return modelResult.Content == null ? null : JsonConvert.DeserializeObject<Color>(modelResult.Content.ToString());
                     }
+                    return null;
                 }
-                return null;
-            } catch (Exception ex) {
-                return null;
+                // A failed request is no "not found": it is thrown, not returned as null.
+                throw new InvalidOperationException("Colour lookup failed: " + (result.ErrorMessage ?? result.StatusDescription), result.ErrorException);
+            } catch (Exception ex) when (!(ex is InvalidOperationException)) {
+                throw new InvalidOperationException("Colour lookup failed: " + ex.Message, ex);
             }
         }
 
@@ -121,7 +130,7 @@ namespace WebService {
                 return null;
             }
         }
-        public async Task Remove(Color entity) {
+        public async Task<bool> Remove(Color entity) {
             try {
                 var client = new RestClient(Core.Constants.ApiEndpoint) { Authenticator = new RestSharp.Authenticators.HttpBasicAuthenticator(Phone, Password) };
                 client.AddDefaultHeader("Token", Core.Constants.Token);
@@ -130,8 +139,10 @@ namespace WebService {
                 var request = new RestRequest(middleware + "remove", Method.POST);
                 request.AddParameter("application/json", JsonConvert.SerializeObject(entity), ParameterType.RequestBody);
                 var result = await client.ExecuteAsync(request);
-                var s = result.IsSuccessful;
-            } catch (Exception ex) { }
+                return result.IsSuccessful;
+            } catch (Exception ex) {
+                return false;
+            }
         }
     }
 }

@@ -21,15 +21,18 @@ namespace WebService {
             this.AuthenticationType = AuthenticationType;
             this.AuthenticationCode = AuthenticationCode;
         }
-        public async Task Clear() {
+        public async Task<bool> Clear() {
             try {
                 var client = new RestClient(Core.Constants.ApiEndpoint) { Authenticator = new RestSharp.Authenticators.HttpBasicAuthenticator(Phone, Password) };
                 client.AddDefaultHeader("Token", Core.Constants.Token);
                 client.AddDefaultHeader("AuthenticationType", AuthenticationType);
                 client.AddDefaultHeader("AuthenticationCode", AuthenticationCode);
                 var request = new RestRequest("api/pigeon/clear", Method.POST);
-                await client.ExecuteAsync(request);
-            } catch (Exception ex) { }
+                var result = await client.ExecuteAsync(request);
+                return result.IsSuccessful;
+            } catch (Exception ex) {
+                return false;
+            }
         }
 
         public async Task<Pigeon[]> GetList() {

@@ -50,7 +50,7 @@ namespace WebService.Services
                 return null;
             }
         }
-        public async Task Restore(string data)
+        public async Task<bool> Restore(string data)
         {
             try
             {
@@ -60,10 +60,12 @@ namespace WebService.Services
                 client.AddDefaultHeader("AuthenticationCode", AuthenticationCode);
                 RestRequest request = new RestRequest(middleware + "Restore", Method.POST);
                 request.AddParameter("data", data);
-                await client.ExecuteAsync(request);
+                var response = await client.ExecuteAsync(request);
+                return response.IsSuccessful;
             }
             catch (Exception)
             {
+                return false;
             }
         }
     }
