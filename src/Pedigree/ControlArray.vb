@@ -64,6 +64,7 @@ Module ControlArray
                 ' The control is taken out of the group box before RemoveAt, because Item(Count -
                 ' 1) names this control only while it is still in the list.
                 ContainerControl.Controls.Remove(Item(Count - 1))
+                Item(Count - 1).Dispose()
                 List.RemoveAt(Count - 1)
             End If
         End Sub
@@ -78,6 +79,7 @@ Module ControlArray
             'i parameter.
             If Count > 0 Then
                 ContainerControl.Controls.Remove(Item(i - 1))
+                Item(i - 1).Dispose()
                 List.RemoveAt(i - 1)
             End If
         End Sub
@@ -278,7 +280,7 @@ Module ControlArray
             List.Add(NewCtl)
             ContainerControl.Controls.Add(NewCtl)
             ' This Tag is the value later sent to the form on click, as the box's 1-based
-            ' position.
+            ' position; RemoveSpecificCheckBox keeps it so.
             NewCtl.Tag = Count 'Starts at 1.
             'Our code modifies only certain properties, not
             'all properties.
@@ -311,6 +313,10 @@ Module ControlArray
                 ' i is 1-based and must be within 1 to Count, or the list throws.
                 ContainerControl.Controls.Remove(Item(i - 1))
                 List.RemoveAt(i - 1)
+                ' The later boxes move down one position, and their Tags with them.
+                For j As Integer = i - 1 To Count - 1
+                    Item(j).Tag = j + 1
+                Next
             End If
         End Sub
         Public Function GetText(ByVal i As Integer) As String
@@ -358,8 +364,7 @@ Module ControlArray
         'The PedBLUP form has a fix that addresses the problem of multiple "like" CheckBoxes.
         Public Sub CheckBoxClick(ByVal Sender As System.Object, ByVal e As System.EventArgs)
             ' The Tag is stored as an Object holding the Integer set in AddCheckBox, so CInt
-            ' recovers the position. That is the position at the time of adding, not necessarily
-            ' the current one.
+            ' recovers the position.
             PedBLUP.CheckBoxFix(DirectCast(Sender, CheckBox).Name, _
                  CInt(DirectCast(Sender, CheckBox).Tag))
         End Sub
@@ -383,8 +388,8 @@ Module ControlArray
             ' sharing a container as one group, so checking one unchecks every other button in
             ' this collection.
             ContainerControl.Controls.Add(NewCtl)
-            ' The Tag is the 1-based position at the time of adding. It is what RadioButtonClick
-            ' passes on.
+            ' The Tag is the 1-based position, kept so by RemoveSpecificRadioButton. It is what
+            ' RadioButtonClick passes on.
             NewCtl.Tag = Count 'Starts at 1.
             'Our code modifies only certain properties, not
             'all properties.
@@ -418,6 +423,10 @@ Module ControlArray
                 ' throws from the list.
                 ContainerControl.Controls.Remove(Item(i - 1))
                 List.RemoveAt(i - 1)
+                ' The later buttons move down one position, and their Tags with them.
+                For j As Integer = i - 1 To Count - 1
+                    Item(j).Tag = j + 1
+                Next
             End If
         End Sub
         Public Function GetText(ByVal i As Integer) As String
@@ -483,8 +492,7 @@ Module ControlArray
         End Function
         'This RadioButton fix is off-loaded to the PedBLUP form.
         Public Sub RadioButtonClick(ByVal Sender As System.Object, ByVal e As System.EventArgs)
-            ' The Name and the integer Tag identify the clicked button to the form. The Tag keeps
-            ' its add-time value even if earlier buttons were removed.
+            ' The Name and the integer Tag identify the clicked button to the form.
             PedBLUP.RadioButtonFix(DirectCast(Sender, RadioButton).Name, _
                  CInt(DirectCast(Sender, RadioButton).Tag))
         End Sub

@@ -349,12 +349,14 @@ Public Class Converge
         Graphics1.DrawLine(myPenW, PicX(Min_X) - 5, PicY(Min_Y), PicX(Generation), PicY(Min_Y))
         Graphics1.DrawLine(myPenW, PicX(Min_X) - 5, PicY(Asymptote), PicX(Min_X), PicY(Asymptote))
         Graphics1.DrawLine(myPenW, PicX(Generation), PicY(Min_Y) + 5, PicX(Generation), PicY(Min_Y))
-        Graphics1.DrawString(strN(5, Min_X), New Font("Verdana", 8), myBrushW, PicX(Min_X) - 18, PicY(Min_Y) + 8)
-        Graphics1.DrawString(Generation, New Font("Verdana", 8), myBrushW, PicX(Generation) - 10, PicY(Min_Y) + 8)
-        Graphics1.DrawString("Generation", New Font("Verdana", 8), myBrushW, PicX(Min_X) + 100, PicY(Min_Y) + 15)
-        Graphics1.DrawString(strN(5, Min_Y + Asymptote_data(1, 0)), New Font("Verdana", 8), myBrushW, PicX(Min_X) - 46, PicY(Min_Y) - 5)
-        Graphics1.DrawString(strN(5, Asymptote + Asymptote_data(1, 0)), New Font("Verdana", 8), myBrushW, PicX(Min_X) - 46, PicY(Asymptote) - 5)
-        Graphics1.DrawString("Fitness", New Font("Verdana", 8), myBrushW, PicX(Min_X) - 50, (PicY(Min_Y) + PicY(Max_Y)) / 2)
+        Using fontV As New Font("Verdana", 8)
+            Graphics1.DrawString(strN(5, Min_X), fontV, myBrushW, PicX(Min_X) - 18, PicY(Min_Y) + 8)
+            Graphics1.DrawString(Generation, fontV, myBrushW, PicX(Generation) - 10, PicY(Min_Y) + 8)
+            Graphics1.DrawString("Generation", fontV, myBrushW, PicX(Min_X) + 100, PicY(Min_Y) + 15)
+            Graphics1.DrawString(strN(5, Min_Y + Asymptote_data(1, 0)), fontV, myBrushW, PicX(Min_X) - 46, PicY(Min_Y) - 5)
+            Graphics1.DrawString(strN(5, Asymptote + Asymptote_data(1, 0)), fontV, myBrushW, PicX(Min_X) - 46, PicY(Asymptote) - 5)
+            Graphics1.DrawString("Fitness", fontV, myBrushW, PicX(Min_X) - 50, (PicY(Min_Y) + PicY(Max_Y)) / 2)
+        End Using
 
         ' Plot the asymptotic value
         Graphics1.DrawLine(myPenG, PicX(0) + 2, PicY(Asymptote), PicX(Generation), PicY(Asymptote))
@@ -391,7 +393,9 @@ Public Class Converge
         'Plot generation zero data point (Must not mask it with the previous loop by clearing the graphic
         PX = PicX(0.0#) : PY = PicY(0.0#)
         Graphics1.FillEllipse(myBrushR, PX - 2, PY - 2, 4, 4)
-        Pic1.CreateGraphics.DrawImage(Bitmap1, 0, 0)
+        Using g As Graphics = Pic1.CreateGraphics
+            g.DrawImage(Bitmap1, 0, 0)
+        End Using
         System.Windows.Forms.Application.DoEvents()
 #End Region
     End Sub

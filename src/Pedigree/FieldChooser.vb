@@ -61,7 +61,7 @@ Public Class FieldChooser
     Public Sub UnloadBoxes()
         Dim I As Integer
         For I = 1 To NumFields
-            MyFieldChooser.clbFields.Items.Remove(I)
+            MyFieldChooser.clbFields.Items.Remove(FieldName(I))
         Next
     End Sub
 

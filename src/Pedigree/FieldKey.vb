@@ -16,8 +16,12 @@ Public Class FieldKey
         ' 5*15 = 123.
         Me.Height = 48 + NumFields * (ScreenFontHeight + FieldSpace)
 
-        ' The bitmap is made after the resize so that it covers the new height.
-        BitmapKey = New Bitmap(Me.Width, Me.Height, Me.CreateGraphics)
+        ' The bitmap is made after the resize so that it covers the new height. The last one is
+        ' released first.
+        If BitmapKey IsNot Nothing Then GraphKey.Dispose() : BitmapKey.Dispose()
+        Using g As Graphics = Me.CreateGraphics
+            BitmapKey = New Bitmap(Me.Width, Me.Height, g)
+        End Using
         GraphKey = Graphics.FromImage(BitmapKey)
 
         Me.BackColor = Pedigree.PedPic.BackColor ' This sets the backcolor of the form only
@@ -28,7 +32,9 @@ Public Class FieldKey
         Next I
 
         'Copy to screen
-        Me.CreateGraphics.DrawImage(BitmapKey, 0, 0)
+        Using g As Graphics = Me.CreateGraphics
+            g.DrawImage(BitmapKey, 0, 0)
+        End Using
     End Sub
 
     Private Sub FieldKey_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint

@@ -300,7 +300,13 @@ Public Class MateSel
         If LCase(HoldStr) = "f" Then HoldStr = False
         If LCase(HoldStr) = "t" Then HoldStr = True
         Dim Grouptf As Boolean
-        Grouptf = CType(HoldStr, Boolean)
+        Try
+            Grouptf = CType(HoldStr, Boolean)
+        Catch exc As Exception
+            MsgBox("Invalid entry")
+            MateSelRunning = False
+            Exit Sub
+        End Try
         If Grouptf And MatingGroupField = 0 Then
             MsgBox("MateSel: No field 'MatingGroup' or 'mGroup' in header of input file.  Aborting run")
             MateSelRunning = False
@@ -352,6 +358,8 @@ Public Class MateSel
 
         Catch exc As Exception
             MsgBox("Invalid entry")
+            MateSelRunning = False
+            Exit Sub
         End Try
 
         ' TargetDegrees is clamped to 0..89.9. Values below 1e-5, including 0, become -0.00001,
@@ -549,8 +557,8 @@ Public Class MateSel
 
         If Grouping = 1 Then MsgBox("Please note that Grouping is at an alpha tesing stage and some grouping features may be non-operational")
 
-        ' The native run happens off the UI thread. Its callbacks reach controls only through
-        ' Invoke in AccessConsole and AccessTextbox.
+        ' The native run happens off the UI thread. Its callbacks reach the console, the matings
+        ' box, the convergence window and UpdateMS through Invoke.
         FortranThread = New Thread(AddressOf RunMateSelFortran)
         FortranThread.Start()
     End Sub
@@ -613,6 +621,7 @@ Public Class MateSel
                 Input(7, MatingF(i))
             Next
         Catch errInput
+            FileClose(7)
             MsgBox("Problem reading " + MyOpenFilePath + "OutMatings.txt.  Look for missing sires in that file - possible lack of legal solution under Natural Matings")
             Exit Sub
         End Try
@@ -760,36 +769,40 @@ Public Class MateSel
                     Call PlotFrontier()
                     Call Plot_F()
                 End If
-                If cbTrackConvergence.Checked Then
-                    If Not Converge.Visible Then
-                        Converge.Show()
+                ' The convergence window and the stop request run on the UI thread, which owns the
+                ' window (default form instances are per thread) and sends the buttons' requests.
+                Me.Invoke(New MethodInvoker(Sub()
+                    If cbTrackConvergence.Checked Then
+                        If Not Converge.Visible Then
+                            Converge.Show()
 
-                        Converge.Left = Me.Left + Me.Width
-                        Converge.Top = Me.Top
+                            Converge.Left = Me.Left + Me.Width
+                            Converge.Top = Me.Top
+                        End If
+                        Converge.Calc(GenerationH(HistLen), FitnessH(HistLen), firstentry, PercentConverged, LastSolutionChanged) ' Now calculate % converged
+                        Converge.ConvergeTest(GenerationH(HistLen), LastSolutionChanged, PercentConverged, Converged)
+                        ' And binds tighter than Or. A pending deferred stop (2) therefore stops the
+                        ' run even when manual stop is checked.
+                        If Converged = 1 And cbManualStop.Checked = False Or StopNow = 2 Then
+                            StopNow = 1
+                            UpdateMS()
+                        End If
+                    Else
+                        ' Without convergence tracking, the only automatic stop is reaching
+                        ' MaxNewGens, and only when manual stop is unchecked.
+                        If GenerationH(HistLen) >= MaxNewGens And cbManualStop.Checked = False Then
+                            StopNow = 1
+                            UpdateMS()
+                        End If
                     End If
-                    Converge.Calc(GenerationH(HistLen), FitnessH(HistLen), firstentry, PercentConverged, LastSolutionChanged) ' Now calculate % converged
-                    Converge.ConvergeTest(GenerationH(HistLen), LastSolutionChanged, PercentConverged, Converged)
-                    ' And binds tighter than Or. A pending deferred stop (2) therefore stops the
-                    ' run even when manual stop is checked.
-                    If Converged = 1 And cbManualStop.Checked = False Or StopNow = 2 Then
-                        StopNow = 1
-                        UpdateMS()
-                    End If
-                Else
-                    ' Without convergence tracking, the only automatic stop is reaching
-                    ' MaxNewGens, and only when manual stop is unchecked.
-                    If GenerationH(HistLen) >= MaxNewGens And cbManualStop.Checked = False Then
-                        StopNow = 1
-                        UpdateMS()
-                    End If
-                End If
+                End Sub))
             End If
         Else
             ConsoleString = HoldStr
             AccessConsole()
             If FrontierDone And StopNow = 2 Then
                 StopNow = 1
-                UpdateMS()
+                Me.Invoke(New MethodInvoker(AddressOf UpdateMS))
             End If
             Application.DoEvents()
         End If
@@ -889,7 +902,10 @@ Public Class MateSel
         GraphInb.DrawString("Progeny Inbreeding, F", fontG, myBrushBlack, 0.3 * PicW, 0.05 * PicH)
         GraphInb.DrawRectangle(myPenB, PicX(xmin) - 2, PicY(ymax) - 12, PicX(xmax) - PicX(xmin) + 14, PicY(ymin) - PicY(ymax) + 12)
         ' frame
-        PicInb.CreateGraphics().DrawImage(BitmapInb, 0, 0)
+        Using g As Graphics = PicInb.CreateGraphics()
+            g.DrawImage(BitmapInb, 0, 0)
+        End Using
+        fontF.Dispose() : fontG.Dispose()
         Application.DoEvents()
     End Sub
     ''' <summary>
@@ -1059,7 +1075,10 @@ Public Class MateSel
 
         End If
 
-        PicFront.CreateGraphics().DrawImage(BitmapFront, 0, 0)
+        Using g As Graphics = PicFront.CreateGraphics()
+            g.DrawImage(BitmapFront, 0, 0)
+        End Using
+        fontG.Dispose()
         Application.DoEvents()
     End Sub
     ''' <summary>
@@ -1142,12 +1161,12 @@ Public Class MateSel
         If DontUpdate = True Then
             Beep()
         Else
-            UpdateMSparas()
+            If Not UpdateMSparas() Then Exit Sub
             UpdateMS()
             DontUpdate = True
         End If
     End Sub
-    Public Sub UpdateMSparas()
+    Public Function UpdateMSparas() As Boolean
         Try
             IndexType = cbIndexType.SelectedIndex
             MinNewGens = CType(ParaTBarray.GetText(17), Integer) ' MinNewGens
@@ -1164,8 +1183,10 @@ Public Class MateSel
             NoChangePercent = CType(ParaTBarray.GetText(16), Single)
         Catch exc As Exception
             MsgBox("Invalid entry")
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     ''' <summary>
     ''' Update.txt is closed before GUIflag is created, so the parameter file is complete whenever
     ''' the flag file exists.

@@ -104,7 +104,8 @@ Public Class PedCoan
                 Coan_mem = 0.5 * (Coan_mem(j, seqsire(i)) + Coan_mem(j, seqdam(i)))
             End If
 
-            xnumrelmatHold(ij) = Coan_mem
+            ' Past the recursion limit the value is built from zeros, so it is not kept.
+            If shells <= ShellsMax Then xnumrelmatHold(ij) = Coan_mem
 
         End If
 

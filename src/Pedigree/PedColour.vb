@@ -147,6 +147,8 @@ Public Class PedColour
 
         ' When nothing changed, nothing is written or republished; only FindShade runs.
         If _isColourChanged Then
+            ' A file that lacks any of the sixteen elements is written afresh; all are set below.
+            If XmlDoc.SelectNodes("/colours/screen/* | /colours/printer/*").Count < 16 Then IO.File.Delete(_xmlFile) : CreateXMLFile()
 
             ' SCREEN COLOUR SETTINGS 
             XmlDoc.SelectSingleNode("//colours/screen/male").InnerText = cpMaleScreen.Colour.ToArgb.ToString
@@ -299,13 +301,17 @@ Public Class PedColour
 
         ' This direct draw is not kept by the control. pbPreviewScreen_Paint repaints from the
         ' bitmap after the box is covered.
-        pbPreviewScreen.CreateGraphics.DrawImage(BitmapPrev, 0, 0)
+        Using g As Graphics = pbPreviewScreen.CreateGraphics
+            g.DrawImage(BitmapPrev, 0, 0)
+        End Using
+        myFontSmall.Dispose() : myBrushText.Dispose()
+        pMale.Dispose() : pFemale.Dispose() : pMF.Dispose()
 
     End Sub
 
     ''' <summary>
-    ''' This only creates the file if it is absent; an existing file with missing elements is left
-    ''' as it is.
+    ''' This only creates the file if it is absent; an existing file with missing elements is
+    ''' written afresh by SaveNewColours.
     ''' </summary>
     Private Sub ApplyScreenDefaults()
         'Check if config. file exists

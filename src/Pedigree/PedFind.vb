@@ -18,7 +18,8 @@ Public Class PedFind
 
         Dim f as integer
         ' In single-field mode every box is cleared and only the clicked item is checked again.
-        If rbOneField.Checked Then
+        ' Emptying the list leaves no item selected (-1), and then nothing is checked.
+        If rbOneField.Checked And clbFields.SelectedIndex >= 0 Then
             For f =0 to clbFields.Items.Count - 1
              clbFields.SetItemChecked(f, False)
             Next f
@@ -51,7 +52,7 @@ Public Class PedFind
 
         Dim f As Integer
         For f = 1 To numfields
-            clbFields.Items.Remove(f)
+            clbFields.Items.Remove(FieldName(f))
         Next f
 
     End Sub
@@ -379,7 +380,9 @@ Public Class PedFind
             Next iHit
             Pedigree.Activitybox.text = "Proband = " & ID(Proband)
             HoldingNow = False
-            Pedigree.PedPic.CreateGraphics.DrawImage(BitmapPed,0,0)
+            Using g As Graphics = Pedigree.PedPic.CreateGraphics
+                g.DrawImage(BitmapPed,0,0)
+            End Using
         End If
 
     End Sub

@@ -232,7 +232,7 @@ Public Class Pedigree
         'Now try to read the first line of the file, as we need to determine if this is going to be a pedigree 
         'file or a gedcom file    NB This is very similar to the read routine used in ProcessPedFile ()
         FileOpen(1, Openedfile, OpenMode.Input)
-        HoldStr = LineInput(1)  'shouldn't be able to fail because file was first checked above
+        HoldStr = If(EOF(1), "", LineInput(1))  'an empty file has no first line
         ' Only a first line equal to "0 head", ignoring case and outer spaces, marks the file as
         ' Gedcom.
         If LCase(Trim(HoldStr)) = "0 head" Then
@@ -678,7 +678,9 @@ L0:
             Next
 
             'display box
-            PedPic.CreateGraphics.DrawImage(BitmapPed, 0, 0)
+            Using g As Graphics = PedPic.CreateGraphics
+                g.DrawImage(BitmapPed, 0, 0)
+            End Using
             'keep track of old co-ord
             Xold = e.X
             Yold = e.Y
@@ -694,6 +696,7 @@ L0:
 
 
         If Zooming < 3 Then
+            If Zooming = 2 Then Zooming = 1 'a click with no drag leaves zoom mode armed, not drawing
             Exit Sub 'can't zoom without active zoompic)
         End If
 
@@ -1188,7 +1191,7 @@ L0:
     End Sub
 
     Private Sub HelpContentsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HelpContentsToolStripMenuItem.Click
-        Help.ShowHelp(Me, "Pedigree.chm", HelpNavigator.TopicId)
+        Help.ShowHelp(Me, "Pedigree.chm", HelpNavigator.TableOfContents)
         'the help file MUST be in the same folder as the pedigree.exe file !
     End Sub
 

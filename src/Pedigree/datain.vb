@@ -20,7 +20,8 @@ Public Class DataIn
         Me.ActivityBox.Items.Clear()
         Me.ActivityBox.Items.Add("Parsing header line ... ")
         FileOpen(1, PedGlob.OpenedFile, OpenMode.Input)
-        PedGlob.HoldStr = LineInput(1)
+        ' An empty file gives an empty header; ReadPed then reports it.
+        PedGlob.HoldStr = If(EOF(1), "", LineInput(1))
         Dim i As Integer
         b = Mid(Trim(PedGlob.HoldStr), 1, 1)
         ' A header starting with a digit is only warned about, and the line is still taken as
@@ -214,7 +215,8 @@ Public Class DataIn
             Exit Sub
         End If
         HoldStr = LineInput(1)
-        If EOF(1) = True Then
+        ' nobs is 0 when only blank lines follow the header.
+        If EOF(1) = True Or PedGlob.nobs = 0 Then
             MsgBox("No data in file", MsgBoxStyle.OkOnly)
             ReadError = 1
             FileClose(1)
@@ -228,6 +230,8 @@ Public Class DataIn
                 Me.DataLineText.Text = Str(j)
             End If
             PedGlob.HoldStr = LineInput(1)
+            ' A blank line is not counted in nobs, so it takes no line number.
+            If PedGlob.HoldStr = "" Then j = j - 1 : Continue Do
             PedGlob.HoldStr = Trim(PedGlob.HoldStr)
             ' first step, we get the array data into our temporary array including the ID, SIRE, and DAM
             mode = 0 : mode2 = 0 : i = 0 : bb = ""
@@ -451,7 +455,6 @@ Public Class DataIn
                     Exit Do
                 End If
             End If
-            If EOF(1) = True Then Exit Do
             System.Windows.Forms.Application.DoEvents()
             If PedGlob.ID(j) = PedGlob.sire(j) Then
                 ReadError = 1
@@ -461,7 +464,7 @@ Public Class DataIn
                 ReadError = 1
                 Me.ActivityBox.Items.Add("ERROR:         Individual " & PedGlob.ID(j) & " is the dam of itself.")
             End If
-        Loop
+        Loop Until EOF(1) = True
         FileClose(1)
         If ReadError = 1 Then
             Me.ActivityBox.Items.Add("")
@@ -999,6 +1002,9 @@ found6:
                 s = s + 1
             End If
         Next i
+        ' Index 0 stands for an unknown parent. ID(0) names it "0" for the lookups below and later
+        ' ones through seqsire and seqdam.
+        PedGlob.ID(0) = "0"
         ' Columns 1 to 3 of Record are rewritten with names looked up through the seq numbers, so
         ' they follow any reordering.
         For i = 1 To PedGlob.nobs
@@ -1006,9 +1012,6 @@ found6:
             PedGlob.Record(i, 2) = PedGlob.ID(PedGlob.seqsire(i))
             PedGlob.Record(i, 3) = PedGlob.ID(PedGlob.seqdam(i))
         Next i
-        ' Index 0 stands for an unknown parent. ID(0) names it "0" for later lookups through
-        ' seqsire and seqdam.
-        PedGlob.ID(0) = "0"
         System.Windows.Forms.Application.DoEvents()
     End Sub
 

@@ -108,4 +108,26 @@ Public Class BlupTests
         Assert.Equal(0.125, Coancestry(coan, "5", "6"), 5)
         coan.cmdClose.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' A row taken from the middle of the dialog's check boxes or radio buttons renumbers the later
+    ''' ones, so a box added next and the boxes before it each report their own row.
+    ''' </summary>
+    <Fact>
+    Public Sub RowsKeepTheirPositionsWhenOneIsRemovedFromTheMiddle()
+        Dim boxes As New Pedigree.ControlArray.CheckBoxArray(New System.Windows.Forms.GroupBox)
+        Dim buttons As New Pedigree.ControlArray.RadioButtonArray(New System.Windows.Forms.GroupBox)
+        For i As Integer = 1 To 3
+            boxes.AddCheckBox(0, 0, 30, "Fixed")
+            buttons.AddRadioButton(0, 0, 30, "Trait")
+        Next
+        boxes.RemoveSpecificCheckBox(2)
+        buttons.RemoveSpecificRadioButton(2)
+        boxes.AddCheckBox(0, 0, 30, "Fixed")
+        buttons.AddRadioButton(0, 0, 30, "Trait")
+        For i As Integer = 0 To 2
+            Assert.Equal(i + 1, CInt(boxes(i).Tag))
+            Assert.Equal(i + 1, CInt(buttons(i).Tag))
+        Next
+    End Sub
 End Class

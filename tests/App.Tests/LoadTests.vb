@@ -59,4 +59,19 @@ Public Class LoadTests
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' Blank lines, in the middle and at the end, are skipped. An empty file is refused with a
+    ''' message and leaves the next file to load as usual.
+    ''' </summary>
+    <Fact>
+    Public Sub BlankLinesAreSkippedAndAnEmptyFileIsRefused()
+        CheckTests.CloseMessageBoxes(Sub() LoadPedigree("data/blanks.csv"))
+        Assert.Equal(3, nobs)
+        Assert.Equal(Seq("A1"), seqsire(Seq("A3")))
+        CheckTests.CloseMessageBoxes(Sub() LoadPedigree("data/empty.ped"))
+        Assert.Equal(0, nobs)
+        LoadPedigree("data/blanks.csv")
+        Assert.Equal(3, nobs)
+    End Sub
 End Class
