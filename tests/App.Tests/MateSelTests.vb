@@ -63,7 +63,6 @@ Public Class MateSelTests
     Public Sub TrackedRunShowsTheConvergenceWindowAndStops()
         Dim shown As Boolean
         Assert.Contains("MateSel run completed", Run(True, Sub() shown = My.Forms.Converge.Visible))
-        My.Forms.Converge.Hide()
         Assert.True(shown)
     End Sub
 
