@@ -249,6 +249,7 @@ Public Class PedColour
             pFemale = New System.Drawing.Pen(cpFemalePrinter.Colour)               'Line colour
             pMale = New Pen(cpMalePrinter.Colour)
             pMF = New Pen(cpSelfingPrinter.Colour)
+            pFemale.Dispose() : pMale.Dispose() : pMF.Dispose()
 
             pFemale = New System.Drawing.Pen(cpFemalePrinter.Colour)                'Line colour
             If DotFptr Then

@@ -1866,7 +1866,9 @@ Module PedGlob
                 GraphPed.DrawString(Record(g, FieldShown(i)), ScreenFont, MyBrush(g, i), PicX(plotx(g)), PicY(ploty(g)) + ScreenFontHeight * (i - 1))
             Next i
         End If
-        Pedigree.PedPic.CreateGraphics.DrawImage(BitmapPed, 0, 0)
+        Using sg As Graphics = Pedigree.PedPic.CreateGraphics
+            sg.DrawImage(BitmapPed, 0, 0)
+        End Using
         Application.DoEvents()
 
         'Redisplay
@@ -1875,8 +1877,11 @@ Module PedGlob
             ' -16777217 - argb equals -1 - rgb. A brush of (255,128,128) gives (0,127,127).
             hb = New System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(-16777217 - MyBrush(k, i).Color.ToArgb))
             GraphPed.DrawString(Record(k, FieldShown(i)), ScreenFont, hb, PicX(plotx(k)), PicY(ploty(k)) + ScreenFontHeight * (i - 1))
+            hb.Dispose()
         Next i
-        Pedigree.PedPic.CreateGraphics.DrawImage(BitmapPed, 0, 0)
+        Using sg As Graphics = Pedigree.PedPic.CreateGraphics
+            sg.DrawImage(BitmapPed, 0, 0)
+        End Using
         Application.DoEvents()
 
         g = k

@@ -364,11 +364,18 @@ Public Class Pedigree
         PicW = PedPic.Width
 
         'Create New Bitmaps 
-        BitmapPed = New Bitmap(PicW, PicH, PedPic.CreateGraphics)
+        Dim OldSurfaces() As IDisposable = {GraphPed, BitmapPed, GraphPedCopy, BitmapPedCopy}
+        Dim ScreenGraph As Graphics = PedPic.CreateGraphics
+        BitmapPed = New Bitmap(PicW, PicH, ScreenGraph)
         GraphPed = Graphics.FromImage(BitmapPed)
 
-        BitmapPedCopy = New Bitmap(PicW, PicH, PedPic.CreateGraphics)
+        BitmapPedCopy = New Bitmap(PicW, PicH, ScreenGraph)
         GraphPedCopy = Graphics.FromImage(BitmapPedCopy)
+        ' The old bitmaps and their graphics are released only once both new ones stand.
+        ScreenGraph.Dispose()
+        For Each OldSurface As IDisposable In OldSurfaces
+            OldSurface.Dispose()
+        Next
 
         'Set the scaling
 
