@@ -2,10 +2,11 @@ Namespace Pedigree
 Module PedGlob
 #Region "Globals"
     ''' <summary>
-    ''' Used by highlightdisp: f blocks re-entry and g holds the last highlighted individual.
+    ''' Used by highlightdisp: HighlightBusy blocks re-entry and LastHighlighted holds the last
+    ''' highlighted individual.
     ''' </summary>
-    Dim f As Integer
-    Dim g As Integer
+    Dim HighlightBusy As Integer
+    Dim LastHighlighted As Integer
     ''' <summary>
     ''' Takes no arguments. FileBLUPdump writes blup.tmp before the call and reads blup.out after
     ''' it.
@@ -68,7 +69,7 @@ Module PedGlob
     Public minrec() As Single
     Public maxrec() As Single
     Public rangerec() As Single
-    Public Noffset, Switchh, Limit As Integer
+    Public Noffset, LastSwap, Limit As Integer
 
     'For retaining last and current key pressed in main screen (Pedigree window)
     Public LastKeyPressed As Keys
@@ -503,7 +504,7 @@ Module PedGlob
             NewProc.StartInfo.Arguments = "ID_err.txt"
             NewProc.Start()
         Else
-            MsgBox("No duplications found", 0, "Duplicate ID's ...")
+            MsgBox("No duplications found", MsgBoxStyle.OkOnly, "Duplicate ID's ...")
         End If
     End Sub
     Public Sub BiSexCheck()
@@ -521,7 +522,7 @@ Module PedGlob
             NewProc.Start()
 
         Else
-            MsgBox("No individuals used as both sire and dam.", 0, "Check for Bisexuality ...")
+            MsgBox("No individuals used as both sire and dam.", MsgBoxStyle.OkOnly, "Check for Bisexuality ...")
         End If
     End Sub
     ''' <summary>
@@ -763,18 +764,18 @@ Module PedGlob
     ''' </summary>
     Public Sub reload()
         'Renumber Obs, seqsire and seqdam of full-ped now part-ped
-        Dim newi, i, temp(), j As Integer
+        Dim newi, i, newindex(), j As Integer
 
-        ReDim temp(nobs)
+        ReDim newindex(nobs)
         ' The proband's ID is taken before renumbering and used afterward to find it again.
         ProbandID = ID(Proband)
         newi = 0
-        ' temp maps old index to new index. Parents that are not kept map to 0 and become unknown.
-        temp(0) = 0
+        ' newindex maps old index to new index. Parents that are not kept map to 0 and become unknown.
+        newindex(0) = 0
         For i = 1 To nobs
             If ReloadFlag(i) = 1 Then
                 newi = newi + 1
-                temp(i) = newi
+                newindex(i) = newi
                 ID(newi) = ID(i)
                 seqsire(newi) = seqsire(i)
                 seqdam(newi) = seqdam(i)
@@ -787,14 +788,14 @@ Module PedGlob
                 If UseSireNote Then SireNote(newi) = SireNote(i) : ShowSireNote(newi) = ShowSireNote(i)
                 If UseDamNote Then DamNote(newi) = DamNote(i) : ShowDamNote(newi) = ShowDamNote(i)
             Else
-                temp(i) = 0
+                newindex(i) = 0
             End If
         Next i
         ReDim ReloadFlag(0)
         nobs = newi
         For i = 1 To nobs
-            seqsire(i) = temp(seqsire(i))
-            seqdam(i) = temp(seqdam(i))
+            seqsire(i) = newindex(seqsire(i))
+            seqdam(i) = newindex(seqdam(i))
         Next i
         PedShown = "part"
         FillProgeny()
@@ -877,18 +878,18 @@ Module PedGlob
         Noffset = Int(N / 2)
         Do While Noffset > 0
             Limit = N - Noffset
-            Switchh = 1
-            Do While Switchh <> 0
-                Switchh = 0
+            LastSwap = 1
+            Do While LastSwap <> 0
+                LastSwap = 0
                 For i = 1 To Limit
                     If nextra(i) > nextra(i + Noffset) Then
                         hold = nextra(i)
                         nextra(i) = nextra(i + Noffset)
                         nextra(i + Noffset) = hold
-                        Switchh = i
+                        LastSwap = i
                     End If
                 Next i
-                Limit = Switchh - Noffset
+                Limit = LastSwap - Noffset
             Loop
             Noffset = Int(Noffset / 2)
             Pedigree.Activitybox.Text = (Pedigree.Activitybox.Text & "*")
@@ -1002,18 +1003,18 @@ Module PedGlob
             Noffset = Int(nobs / 2)
             Do While Noffset > 0
                 Limit = nobs - Noffset
-                Switchh = 1
-                Do While Switchh <> 0
-                    Switchh = 0
+                LastSwap = 1
+                Do While LastSwap <> 0
+                    LastSwap = 0
                     For i = 1 To Limit
                         If TierCrit(ps(i)) > TierCrit(ps(i + Noffset)) Then
                             temp = ps(i)
                             ps(i) = ps(i + Noffset)
                             ps(i + Noffset) = temp
-                            Switchh = i
+                            LastSwap = i
                         End If
                     Next i
-                    Limit = Switchh - Noffset
+                    Limit = LastSwap - Noffset
                 Loop
                 Noffset = Int(Noffset / 2)
             Loop
@@ -1154,10 +1155,10 @@ Module PedGlob
     ''' nearest-progeny tier seen by that parent's own parents.
     ''' </summary>
     Public Sub Drop()
-        Dim len, k, i, j, jj As Integer
+        Dim changed, k, i, j, jj As Integer
         'minimizes level of an ancestor so it loses only one degree of freedom
         Do
-            len = 0
+            changed = 0
             'Each parent goes one level above its lowest progeny
             For k = 1 To nobs
                 If nprog(k) > 0 Then
@@ -1169,7 +1170,7 @@ Module PedGlob
                         If posy(i) < j Then j = posy(i)
                     Next jj
                     If posy(k) < j - 1 Then
-                        len = 1
+                        changed = 1
                     End If
                     posy(k) = j - 1
                 End If
@@ -1179,7 +1180,7 @@ Module PedGlob
                 ploty(k) = posy(k)
             Next k
 
-        Loop While len = 1
+        Loop While changed = 1
 
     End Sub
     Public Sub Relocate()
@@ -1574,7 +1575,7 @@ Module PedGlob
     Public Sub SwapParents()
         Dim ai, ak, j, i, iadd, ncycle, oldi, oldj, ti As Integer
         Dim tempshift(posxMax), d As Single
-        Dim lastchanged, m, startx, endx, t As Integer
+        Dim maxcycles, m, startx, endx, t As Integer
 
         If nobs = 0 Then
             Beep()
@@ -1582,20 +1583,20 @@ Module PedGlob
         End If
 
         'set up sensible maximum number of cycles dependent upon size of pedigrees
-        lastchanged = 0
-        ' Limits the number of sweeps by pedigree size. Above 8000 individuals, lastchanged stays
+        maxcycles = 0
+        ' Limits the number of sweeps by pedigree size. Above 8000 individuals, maxcycles stays
         ' 0 and no swapping is done.
         If nobs <= 1000 Then
-            lastchanged = 5
+            maxcycles = 5
         ElseIf nobs <= 2000 Then
-            lastchanged = 3
+            maxcycles = 3
         ElseIf nobs <= 5000 Then
-            lastchanged = 2
+            maxcycles = 2
         ElseIf nobs <= 8000 Then
-            lastchanged = 1
+            maxcycles = 1
         End If
 
-        If lastchanged = 0 Then Exit Sub
+        If maxcycles = 0 Then Exit Sub
         If nobs > 20000 And Displaymode = "all" Then
             HoldStr = ""
             HoldStr = HoldStr & "   You have " & Str(nobs) & " individuals here, optimisation will be slow." & vbCr & vbCr
@@ -1678,7 +1679,7 @@ Module PedGlob
                 End If
             Next j
         Next i
-        If m = 1 And ncycle < lastchanged Then
+        If m = 1 And ncycle < maxcycles Then
             GoTo 10
         End If
 
@@ -1809,17 +1810,18 @@ Module PedGlob
     Public Sub highlightdisp(ByVal X As Integer, ByVal Y As Integer)
         'Whilst pointer is over screen, highlight the nearest animal
 
-        If f = 1 Then Exit Sub
+        If HighlightBusy = 1 Then Exit Sub
         If occupantdimmed <> 1 Then Exit Sub
-        ' g can exceed nobs after a smaller pedigree or a part pedigree has been loaded.
-        If g > nobs Then g = 1
+        ' LastHighlighted can exceed nobs after a smaller pedigree or a part pedigree has been
+        ' loaded.
+        If LastHighlighted > nobs Then LastHighlighted = 1
 
         Dim i, j, k As Integer
         Dim hb As System.Drawing.Brush
 
-        ' f blocks re-entry while a highlight is being drawn, since DoEvents below can deliver
-        ' another pointer event. It is cleared on every exit path after this point.
-        f = 1
+        ' HighlightBusy blocks re-entry while a highlight is being drawn, since DoEvents below can
+        ' deliver another pointer event. It is cleared on every exit path after this point.
+        HighlightBusy = 1
 
         If posyMax = 0 Then
             i = 0
@@ -1854,16 +1856,16 @@ Module PedGlob
 
         k = occupant(j, i)
         If k = 0 Then
-            f = 0
+            HighlightBusy = 0
             Exit Sub
         End If
 
         'Unhighlight
-        If g > 0 Then
+        If LastHighlighted > 0 Then
             ' Redraws the previously highlighted individual in its normal brushes before
             ' highlighting the new one.
             For i = 1 To NumFieldsShown  'Loop thru field data output
-                GraphPed.DrawString(Record(g, FieldShown(i)), ScreenFont, MyBrush(g, i), PicX(plotx(g)), PicY(ploty(g)) + ScreenFontHeight * (i - 1))
+                GraphPed.DrawString(Record(LastHighlighted, FieldShown(i)), ScreenFont, MyBrush(LastHighlighted, i), PicX(plotx(LastHighlighted)), PicY(ploty(LastHighlighted)) + ScreenFontHeight * (i - 1))
             Next i
         End If
         Using sg As Graphics = Pedigree.PedPic.CreateGraphics
@@ -1884,8 +1886,8 @@ Module PedGlob
         End Using
         Application.DoEvents()
 
-        g = k
-        f = 0
+        LastHighlighted = k
+        HighlightBusy = 0
     End Sub
     ''' <summary>
     ''' Orders each tier by the first shown field, numerically by Val or otherwise as strings, then
@@ -2289,12 +2291,10 @@ Module PedGlob
     Public Sub ZoomThumbCreate()
         Dim x1thumb, x2thumb, y1thumb, y2thumb As Integer
         Dim multiplier As Single
-        Dim temp As Image.GetThumbnailImageAbort
         ThumbTrimX = 0
         ThumbTrimY = 0
         ZoomThumb.Hide()
-        temp = Nothing
-        BitmapThumb = BitmapPedCopy.GetThumbnailImage(ZoomThumb.Width, ZoomThumb.Height, temp, IntPtr.Zero)
+        BitmapThumb = BitmapPedCopy.GetThumbnailImage(ZoomThumb.Width, ZoomThumb.Height, Nothing, IntPtr.Zero)
 
         GraphicsThumb = Graphics.FromImage(BitmapThumb)
         multiplier = (ZoomThumb.Width + ThumbTrimX) / ZoomThumb.Width
@@ -2360,7 +2360,7 @@ Module PedGlob
     End Function
 
     Public Sub Statistics()
-        Dim totsire As String
+        Dim nrecstr As String
         Dim i, j, N As Integer
         Dim M1, MD, bisexprog As Integer
         Dim MIDS, meanDD As Single
@@ -2434,12 +2434,12 @@ Module PedGlob
                     Next i
                     If MD > 0 Then
                         HoldStr = Str(meanDD / MD)
-                        totsire = Str(MD)
+                        nrecstr = Str(MD)
                     Else
                         HoldStr = "."
-                        totsire = Str(MD)
+                        nrecstr = Str(MD)
                     End If
-                    PedStats.lbStats.Items.Add(Mid(FieldName(j) & Space(N), 1, N) & Mid(totsire & Space(N), 1, N) & Mid(HoldStr & Space(N), 1, N) & Mid(Str(minrec(j)) & Space(N), 1, N) & Mid(Str(maxrec(j)) & Space(N), 1, N))
+                    PedStats.lbStats.Items.Add(Mid(FieldName(j) & Space(N), 1, N) & Mid(nrecstr & Space(N), 1, N) & Mid(HoldStr & Space(N), 1, N) & Mid(Str(minrec(j)) & Space(N), 1, N) & Mid(Str(maxrec(j)) & Space(N), 1, N))
                 End If
             Next j
 
@@ -2486,14 +2486,14 @@ Module PedGlob
     Public Sub FileBLUPdump()
         Dim i, j, nfix, ncova, itrt, irec, ipt, nforw, readid As Integer
         Dim MissTrait, Herit, VRrat As Single
-        Dim record_id() As Single
+        Dim traitval() As Single
         Dim jtyp As Integer
 
-        ReDim record_id(nobs)
+        ReDim traitval(nobs)
         Cursor.Current = Cursors.WaitCursor
 
         Herit = Val(PedBLUP.TextHeritability.Text)
-        MissTrait = Val(-999999)
+        MissTrait = -999999
         nfix = 0
         ' The check box and radio arrays cover data fields only, so array item i is field i+3.
         For i = 1 To NumFields - 3
@@ -2532,15 +2532,15 @@ Module PedGlob
             End If
             For i = 1 To nobs
                 If Record(i, irec) = "." Then
-                    record_id(i) = MissTrait
+                    traitval(i) = MissTrait
                 Else
-                    record_id(i) = Record(i, irec)
+                    traitval(i) = Record(i, irec)
                 End If
 
             Next i
         Else
             For i = 1 To nobs
-                record_id(i) = 0
+                traitval(i) = 0
             Next i
         End If
 
@@ -2594,7 +2594,7 @@ Module PedGlob
                     If Record(i, ipt) = "." Then
                         ' A missing covariable is written as 0 and also marks this individual's
                         ' trait as missing.
-                        record_id(i) = MissTrait
+                        traitval(i) = MissTrait
                         Print(7, 0)
                     Else
                         Print(7, " ", Val(Record(i, ipt)))
@@ -2602,7 +2602,7 @@ Module PedGlob
                 End If
             Next j
             If inbonly = 0 Then
-                PrintLine(7, " " & Str(record_id(i)))
+                PrintLine(7, " " & Str(traitval(i)))
             Else
                 PrintLine(7, " -0.12345")
             End If
@@ -2769,7 +2769,7 @@ Module PedGlob
     Public Sub PrunePed()
 
         Dim i, j, nprune As Integer
-        Dim nsave As Integer
+        Dim nfinalprune As Integer
         Dim OldFileName, temp1 As String
         Dim candstat, ngens, gen As Integer
         Dim changedtopruned As Integer
@@ -2874,12 +2874,12 @@ Module PedGlob
             Next i
         End If
 
-        nsave = 0
-        ' From here on, nsave counts individuals still marked for pruning after the rescues.
+        nfinalprune = 0
+        ' From here on, nfinalprune counts individuals still marked for pruning after the rescues.
         For i = 1 To nobs
-            If Pruned(i) = 1 Then nsave = nsave + 1
+            If Pruned(i) = 1 Then nfinalprune = nfinalprune + 1
         Next i
-        If nsave = 0 Then
+        If nfinalprune = 0 Then
             MsgBox(Str(nprune) & " individuals were pruned, but all were rescued")
             PedPrune.Hide()
             Exit Sub
@@ -2892,15 +2892,15 @@ Module PedGlob
             HoldStr = HoldStr & "Number finally pruned:" & vbCrLf
             temp1 = ""
             temp1 = temp1 & nprune & vbCrLf
-            temp1 = temp1 & (nprune - nsave) & vbCrLf
-            temp1 = temp1 & nsave & vbCrLf
+            temp1 = temp1 & (nprune - nfinalprune) & vbCrLf
+            temp1 = temp1 & nfinalprune & vbCrLf
         Else
-            nsave = nprune
+            nfinalprune = nprune
             HoldStr = "Number pruned:" & vbCrLf
-            temp1 = nsave & vbCrLf
+            temp1 = nfinalprune & vbCrLf
         End If
         HoldStr = HoldStr & "Number in new pedigree:" & vbCrLf
-        temp1 = temp1 & (nobs - nsave) & vbCrLf & vbCrLf
+        temp1 = temp1 & (nobs - nfinalprune) & vbCrLf & vbCrLf
 
         PedPrune.lbLabels.Text = HoldStr
 
@@ -2961,19 +2961,18 @@ Module PedGlob
     ''' been compacted yet, it offers to reload first.
     ''' </summary>
     Public Sub SavePartPedigree()
-        Dim UseFull As Integer
-        UseFull = 0
+        Dim Response As Integer
+        Response = 0
         Dim i, J5 As Integer
-        Dim OldFileName, NewFileName, TempFile, MyNo As String
+        Dim OldFileName, NewFileName, FileExt As String
         If Not PedShown = "part" Then
             If Displaymode = "all" Then
                 MsgBox("Please select just part of your pedigree, and then optimise the display before saving yourpart pedigree")
                 Exit Sub
             Else
-                UseFull = MsgBox("Please optimise your part-pedigree before saving it.  Click OK to do this now", MsgBoxStyle.OkCancel)
-                ' MsgBox returns 1 for OK, 2 for Cancel and 6 for Yes.
-                If UseFull = 2 Then Exit Sub  'ie cancel
-                If UseFull = 1 Then
+                Response = MsgBox("Please optimise your part-pedigree before saving it.  Click OK to do this now", MsgBoxStyle.OkCancel)
+                If Response = MsgBoxResult.Cancel Then Exit Sub
+                If Response = MsgBoxResult.Ok Then
                     reload()
                     If PedStats.Visible Then Statistics()
                 End If
@@ -2981,10 +2980,9 @@ Module PedGlob
         End If
 
         OldFileName = Mid(OpenedFile, 1, Len(OpenedFile) - 4)
-        TempFile = Mid(OpenedFile, Len(OpenedFile) - 3, 4)
-        MyNo = Trim(Str(nobs))
+        FileExt = Mid(OpenedFile, Len(OpenedFile) - 3, 4)
         ' "ped.txt" with 153 individuals becomes "ped_153.txt".
-        NewFileName = OldFileName & "_" & MyNo & TempFile
+        NewFileName = OldFileName & "_" & Trim(Str(nobs)) & FileExt
         FileOpen(1, NewFileName, OpenMode.Output, OpenAccess.Write)
 
         HoldStr = ""
@@ -3006,8 +3004,8 @@ Module PedGlob
         Next i
 
         FileClose(1)
-        UseFull = MsgBox("Part Pedigrees save as " & NewFileName & vbCr & vbCr & "Click Yes to open this file now", MsgBoxStyle.YesNo)
-        If UseFull = 6 Then
+        Response = MsgBox("Part Pedigrees save as " & NewFileName & vbCr & vbCr & "Click Yes to open this file now", MsgBoxStyle.YesNo)
+        If Response = MsgBoxResult.Yes Then
             OpenedFile = NewFileName
             ProcessPedFile(0)
             Pedigree.Text = "Pedigree Viewer  " & OpenedFile

@@ -34,7 +34,7 @@ Partial Class Pedigree
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.SaveSequentialIDFiletxtToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.SaveSequentialIDFilecsvToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SaveBitmapFilecsvToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SaveBitmapFileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -135,7 +135,7 @@ Partial Class Pedigree
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.OpenGedcomFileToolStripMenuItem, Me.ToolStripSeparator1, Me.SaveSequentialIDFiletxtToolStripMenuItem, Me.SaveSequentialIDFilecsvToolStripMenuItem, Me.SaveBitmapFilecsvToolStripMenuItem, Me.SaveAPartpedigreeToolStripMenuItem, Me.ToolStripSeparator2, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OpenToolStripMenuItem, Me.OpenGedcomFileToolStripMenuItem, Me.ToolStripSeparator1, Me.SaveSequentialIDFiletxtToolStripMenuItem, Me.SaveSequentialIDFilecsvToolStripMenuItem, Me.SaveBitmapFileToolStripMenuItem, Me.SaveAPartpedigreeToolStripMenuItem, Me.ToolStripSeparator2, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(37, 20)
         Me.FileToolStripMenuItem.Text = "&File"
@@ -170,11 +170,11 @@ Partial Class Pedigree
         Me.SaveSequentialIDFilecsvToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
         Me.SaveSequentialIDFilecsvToolStripMenuItem.Text = "&Save sequential ID file (CSV for Excel)"
         '
-        'SaveBitmapFilecsvToolStripMenuItem
+        'SaveBitmapFileToolStripMenuItem
         '
-        Me.SaveBitmapFilecsvToolStripMenuItem.Name = "SaveBitmapFilecsvToolStripMenuItem"
-        Me.SaveBitmapFilecsvToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
-        Me.SaveBitmapFilecsvToolStripMenuItem.Text = "&Save image of pedigree diagram (BMP)"
+        Me.SaveBitmapFileToolStripMenuItem.Name = "SaveBitmapFileToolStripMenuItem"
+        Me.SaveBitmapFileToolStripMenuItem.Size = New System.Drawing.Size(280, 22)
+        Me.SaveBitmapFileToolStripMenuItem.Text = "&Save image of pedigree diagram (BMP)"
         '
         'ToolStripSeparator2
         '
@@ -858,7 +858,7 @@ Partial Class Pedigree
     Friend WithEvents HoldSelectionsAltToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MateSelectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NoLinksShownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveBitmapFilecsvToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveBitmapFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrunePedigreeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DisplayFieldsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveAPartpedigreeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

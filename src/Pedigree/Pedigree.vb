@@ -187,13 +187,9 @@ Public Class Pedigree
     ''' </summary>
     Public Sub OpenFile(ByVal FileIntention As String)   'expecting "Pedigree" or "Gedcom"
         'function extracted from Sub Pedigree_Load 21 Feb 2011
-        Dim Temp As String
-
-        Temp = "Pedigree files (*.ped; *.txt; *.dat; *.csv)|*.ped; *.txt; *.dat; *.csv" + _
+        OpenPedDialog.Filter = "Pedigree files (*.ped; *.txt; *.dat; *.csv)|*.ped; *.txt; *.dat; *.csv" + _
             "|Gedcom files (*.ged)|*.ged" + _
             "|All files (*.*)|*.*"
-
-        OpenPedDialog.Filter = Temp
         OpenPedDialog.InitialDirectory = MyOpenFilePath
         'set the correct index into the file dialog file type array
         If FileIntention = "Pedigree" Then
@@ -291,7 +287,6 @@ Public Class Pedigree
 
             'first, to see if we're forcing degrees of relationships !!!!
 
-            Dim dudmouseupplicate As Integer
             ' mousebut is 1 for left, 2 for right and 0 for any other button; shifted and
             ' controled are 0 or 1.
             Dim mousebut As Integer, shifted As Integer, controled As Integer
@@ -300,7 +295,6 @@ Public Class Pedigree
             If e.Button = MouseButtons.Right Then mousebut = 2
             shifted = 0
             controled = 0
-            dudmouseupplicate = 0
             ' -1 means no digit key is held. Only the top-row digit keys count; keypad digits
             ' leave it at -1.
             RelDegrees = -1
@@ -987,7 +981,7 @@ L0:
 
     End Sub
 
-    Private Sub SaveBitmapFilecsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBitmapFilecsvToolStripMenuItem.Click
+    Private Sub SaveBitmapFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveBitmapFileToolStripMenuItem.Click
         ' "herd.ped" becomes "herd.bmp", written with the system's path separator. The image is
         ' whatever BitmapPed holds now, including any zoom box.
         BitmapPed.Save(Replace(Mid(Openedfile, 1, Len(Openedfile) - 3) + "bmp", "\", IO.Path.DirectorySeparatorChar), Imaging.ImageFormat.Bmp)
@@ -1219,13 +1213,10 @@ L0:
     End Sub
 
     Private Sub PrunePedigreeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrunePedigreeToolStripMenuItem.Click
-        Dim NewSize As System.Drawing.SizeF
-
         ' 424 is the height at the designer's font width of 6 and is stretched in proportion, so a
         ' width of 7.5 gives 530.
-        NewSize = PedPrune.CurrentAutoScaleDimensions
-        If NewSize.Width > 7.0! Then
-            '       windowscale factor = NewSize.Width / 6.0!
+        If PedPrune.CurrentAutoScaleDimensions.Width > 7.0! Then
+            '       windowscale factor = PedPrune.CurrentAutoScaleDimensions.Width / 6.0!
             '           therefore dimensions have to be stretched by this factor
             PedPrune.Height = CInt(424.0! * PedPrune.CurrentAutoScaleDimensions.Width / 6.0!)
         Else

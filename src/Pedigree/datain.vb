@@ -71,12 +71,12 @@ Public Class DataIn
             mode = 0
             mode2 = 0
             bb = ""
-            nparentheses = 0
+            nquotes = 0
             For i = 1 To Lena
                 b = Mid(PedGlob.HoldStr, i, 1)
-                ' nparentheses counts double-quote characters, so an odd total means a quote was
+                ' nquotes counts double-quote characters, so an odd total means a quote was
                 ' never closed.
-                If b = """" Then nparentheses = nparentheses + 1
+                If b = """" Then nquotes = nquotes + 1
                 If mode + mode2 = 0 And i < Lena Then
                     If b <> " " And b <> "" Then
                         PedGlob.NumFields = PedGlob.NumFields + 1
@@ -123,7 +123,7 @@ Public Class DataIn
                 End If
             Next i
             If b <> """" Then bbb = bbb & bb
-            If nparentheses Mod 2 <> 0 Then
+            If nquotes Mod 2 <> 0 Then
                 MsgBox(PedGlob.HoldStr & Chr(13) & Chr(13) & bbb & Chr(13) & Chr(13) & _
                 "You do not have an even number of parentheses in the header line. Please fix this.")
             End If
@@ -172,7 +172,7 @@ Public Class DataIn
     Dim Record2(,) As String
     Dim delimiter, b, bb, bbb, astr As String
     Dim Lena As Integer
-    Dim mode, mode2, nparentheses, reportNobs As Integer
+    Dim mode, mode2, nquotes, reportNobs As Integer
     ''' <summary>
     ''' Reads every data line. Field 1 is ID, 2 is sire, 3 is dam, and fields from 4 go to Record(j,
     ''' i). A field starts as type "N" and turns "A" once any value in it holds text. ReadError is 1
@@ -497,11 +497,11 @@ Public Class DataIn
     Public Sub PVseq(ByVal mode As Integer, ByRef PedError As Integer)
         'mode is 0 when not creating dummy parents.
         'mode is 1 when creating dummy parents.
-        Dim i, j, k, s, nDuplicate As Integer
+        Dim i, j, k, s, ndummy As Integer
         Dim iparent, ipos, icheck, ilast As Integer
         Dim Hold, Sort() As String
         Dim IDSortKey() As Integer
-        Dim ssort(), ssortd(), NewIDSortKey(), newssortd() As String
+        Dim ssort(), ssortd(), newssort(), newssortd() As String
         Dim usort(), usortd() As Integer
         ReDim Sort(PedGlob.nobs)
         ReDim IDSortKey(PedGlob.nobs)
@@ -530,15 +530,15 @@ Public Class DataIn
             End If
         Next i
         If mode = 1 Then
-            nDuplicate = 0
+            ndummy = 0
             For i = 1 To PedGlob.nobs
                 ' The missing parent of the nth animal with exactly one known parent is named
                 ' "dum" & n. For example, the third such animal gets "dum3", so each placeholder
                 ' is a distinct parent.
                 If (PedGlob.sire(i) = "0" And PedGlob.dam(i) <> "0") Or (PedGlob.sire(i) <> "0" And PedGlob.dam(i) = "0") Then
-                    nDuplicate = nDuplicate + 1
-                    If PedGlob.sire(i) = "0" Then PedGlob.sire(i) = "dum" & Trim(Str(nDuplicate))
-                    If PedGlob.dam(i) = "0" Then PedGlob.dam(i) = "dum" & Trim(Str(nDuplicate))
+                    ndummy = ndummy + 1
+                    If PedGlob.sire(i) = "0" Then PedGlob.sire(i) = "dum" & Trim(Str(ndummy))
+                    If PedGlob.dam(i) = "0" Then PedGlob.dam(i) = "dum" & Trim(Str(ndummy))
                 End If
             Next i
         End If
@@ -551,18 +551,18 @@ Public Class DataIn
         PedGlob.Noffset = Int(PedGlob.nobs / 2)
         While PedGlob.Noffset > 0
             PedGlob.Limit = PedGlob.nobs - PedGlob.Noffset
-            PedGlob.Switchh = 1
-            While PedGlob.Switchh <> 0
-                PedGlob.Switchh = 0
+            PedGlob.LastSwap = 1
+            While PedGlob.LastSwap <> 0
+                PedGlob.LastSwap = 0
                 For i = 1 To PedGlob.Limit
                     If Sort(i) > Sort(i + PedGlob.Noffset) Then
                         Hold = Sort(i)
                         Sort(i) = Sort(i + PedGlob.Noffset)
                         Sort(i + PedGlob.Noffset) = Hold
-                        PedGlob.Switchh = i
+                        PedGlob.LastSwap = i
                     End If
                 Next i
-                PedGlob.Limit = PedGlob.Switchh - PedGlob.Noffset
+                PedGlob.Limit = PedGlob.LastSwap - PedGlob.Noffset
             End While
             PedGlob.Noffset = Int(PedGlob.Noffset / 2)
         End While
@@ -594,18 +594,18 @@ Public Class DataIn
         PedGlob.Noffset = Int(PedGlob.nobs / 2)
         While PedGlob.Noffset > 0
             PedGlob.Limit = PedGlob.nobs - PedGlob.Noffset
-            PedGlob.Switchh = 1
-            While PedGlob.Switchh <> 0
-                PedGlob.Switchh = 0
+            PedGlob.LastSwap = 1
+            While PedGlob.LastSwap <> 0
+                PedGlob.LastSwap = 0
                 For i = 1 To PedGlob.Limit
                     If Sort(i) > Sort(i + PedGlob.Noffset) Then
                         Hold = Sort(i)
                         Sort(i) = Sort(i + PedGlob.Noffset)
                         Sort(i + PedGlob.Noffset) = Hold
-                        PedGlob.Switchh = i
+                        PedGlob.LastSwap = i
                     End If
                 Next i
-                PedGlob.Limit = PedGlob.Switchh - PedGlob.Noffset
+                PedGlob.Limit = PedGlob.LastSwap - PedGlob.Noffset
             End While
             PedGlob.Noffset = Int(PedGlob.Noffset / 2)
         End While
@@ -638,20 +638,20 @@ Public Class DataIn
         While PedGlob.Noffset > 0
 
             PedGlob.Limit = PedGlob.nobs - PedGlob.Noffset
-            PedGlob.Switchh = 1
-            While PedGlob.Switchh <> 0
-                PedGlob.Switchh = 0
+            PedGlob.LastSwap = 1
+            While PedGlob.LastSwap <> 0
+                PedGlob.LastSwap = 0
                 For i = 1 To PedGlob.Limit
                     If Sort(i) > Sort(i + PedGlob.Noffset) Then
                         Hold = Sort(i) : Sort(i) = Sort(i + PedGlob.Noffset) : Sort(i + PedGlob.Noffset) = Hold
-                        ' nDuplicate is only a swap holder here.
-                        nDuplicate = IDSortKey(i)
+                        ' ndummy is only a swap holder here.
+                        ndummy = IDSortKey(i)
                         IDSortKey(i) = IDSortKey(i + PedGlob.Noffset)
-                        IDSortKey(i + PedGlob.Noffset) = nDuplicate
-                        PedGlob.Switchh = i
+                        IDSortKey(i + PedGlob.Noffset) = ndummy
+                        PedGlob.LastSwap = i
                     End If
                 Next i
-                PedGlob.Limit = PedGlob.Switchh - PedGlob.Noffset
+                PedGlob.Limit = PedGlob.LastSwap - PedGlob.Noffset
             End While
             PedGlob.Noffset = Int(PedGlob.Noffset / 2)
         End While
@@ -714,13 +714,13 @@ found2:
                 usort(iparent) = PedGlob.nobs + PedGlob.newsires
             End If
         Next iparent
-        ReDim NewIDSortKey(PedGlob.newsires)
+        ReDim newssort(PedGlob.newsires)
         icheck = 0
-        ' NewIDSortKey(k) is the name of the kth unlisted sire and becomes the ID of new row k.
+        ' newssort(k) is the name of the kth unlisted sire and becomes the ID of new row k.
         For iparent = 1 To PedGlob.nsires
             If usort(iparent) > PedGlob.nobs Then
                 icheck = icheck + 1
-                NewIDSortKey(usort(iparent) - PedGlob.nobs) = ssort(iparent)
+                newssort(usort(iparent) - PedGlob.nobs) = ssort(iparent)
             End If
         Next iparent
         If icheck <> PedGlob.newsires Then
@@ -958,7 +958,7 @@ found6:
         ' New sires fill rows 1 to newsires and new dams the rows after, matching the numbers set
         ' above. They have unknown parents and every field set to Missing.
         For i = 1 To PedGlob.newsires
-            PedGlob.ID(i) = NewIDSortKey(i) : PedGlob.seqsire(i) = 0 : PedGlob.seqdam(i) = 0
+            PedGlob.ID(i) = newssort(i) : PedGlob.seqsire(i) = 0 : PedGlob.seqdam(i) = 0
             For j = 1 To PedGlob.NumFields
                 PedGlob.Record(i, j) = PedGlob.Missing
             Next j
@@ -970,7 +970,7 @@ found6:
             Next j
         Next i
         ' --------- P.A. FINISHED ESTABLISH ID NAMES, SEQ #'s, and DATA FOR DUMMIES ----------
-        ReDim NewIDSortKey(0), newssortd(0), IDSortKey(0), Sort(0), PedGlob.sire(0), PedGlob.dam(0)
+        ReDim newssort(0), newssortd(0), IDSortKey(0), Sort(0), PedGlob.sire(0), PedGlob.dam(0)
         icheck = 0
         For i = 1 To PedGlob.nobs
             ' A parent number at or above the animal's own row means the parent is not listed
@@ -987,12 +987,12 @@ found6:
                 Me.ActivityBox.Items.Add("***             See file Ped_err.txt                 ***")
                 Me.ActivityBox.Items.Add("***     Please fix these errors then try again.      ***")
                 ' Opens the error listing in Notepad from the current directory.
-                Dim firefox As New System.Diagnostics.Process
-                firefox.StartInfo.CreateNoWindow = False
-                firefox.StartInfo.UseShellExecute = False
-                firefox.StartInfo.FileName = "notepad.exe"
-                firefox.StartInfo.Arguments = ("Ped_err.txt")
-                firefox.Start()
+                Dim notepadProcess As New System.Diagnostics.Process
+                notepadProcess.StartInfo.CreateNoWindow = False
+                notepadProcess.StartInfo.UseShellExecute = False
+                notepadProcess.StartInfo.FileName = "notepad.exe"
+                notepadProcess.StartInfo.Arguments = ("Ped_err.txt")
+                notepadProcess.Start()
                 Exit Sub
             End If
         End If
@@ -1021,8 +1021,8 @@ found6:
     ''' of any dam, from seqsire and seqdam. Runs after PVseq.
     ''' </summary>
     Public Sub GetMaxFS()
-        Dim famsize() As Long
-        ReDim famsize(PedGlob.nobs)
+        Dim famkey() As Long
+        ReDim famkey(PedGlob.nobs)
         Me.ActivityBox.Items.Add(" Finding maximum FS family size and maximum mates ... ")
         System.Windows.Forms.Application.DoEvents()
         Dim Sort, maxint, famnum As Long
@@ -1032,37 +1032,37 @@ found6:
             ' Each animal gets one key per parent pair: sire seq * 100000000 + dam seq. For
             ' example, sire 12 and dam 345 give 1200000345. Sorting the keys puts full sibs next
             ' to each other. Decoding with k and l needs both seq numbers below 100000000.
-            famsize(i) = maxint * PedGlob.seqsire(i) + PedGlob.seqdam(i)
+            famkey(i) = maxint * PedGlob.seqsire(i) + PedGlob.seqdam(i)
         Next i
         PedGlob.Noffset = Int(PedGlob.nobs / 2)
         While PedGlob.Noffset > 0
             PedGlob.Limit = PedGlob.nobs - PedGlob.Noffset
-            PedGlob.Switchh = 1
-            While PedGlob.Switchh <> 0
-                PedGlob.Switchh = 0
+            PedGlob.LastSwap = 1
+            While PedGlob.LastSwap <> 0
+                PedGlob.LastSwap = 0
                 For i = 1 To PedGlob.Limit
-                    If famsize(i) > famsize(i + PedGlob.Noffset) Then
-                        Sort = famsize(i) : famsize(i) = famsize(i + PedGlob.Noffset) : famsize(i + PedGlob.Noffset) = Sort
-                        PedGlob.Switchh = i
+                    If famkey(i) > famkey(i + PedGlob.Noffset) Then
+                        Sort = famkey(i) : famkey(i) = famkey(i + PedGlob.Noffset) : famkey(i + PedGlob.Noffset) = Sort
+                        PedGlob.LastSwap = i
                     End If
                 Next i
-                PedGlob.Limit = PedGlob.Switchh - PedGlob.Noffset
+                PedGlob.Limit = PedGlob.LastSwap - PedGlob.Noffset
             End While
             PedGlob.Noffset = Int(PedGlob.Noffset / 2)
         End While
         maxmates = 0
         mates = 1
         For i = 2 To PedGlob.nobs
-            k = Int(famsize(i) / maxint)
-            l = famsize(i) - maxint * k
+            k = Int(famkey(i) / maxint)
+            l = famkey(i) - maxint * k
             ' Only offspring with both parents known count toward a full-sib family, and a run of
             ' equal keys is one family.
-            If famsize(i) = famsize(i - 1) And k <> 0 And l <> 0 Then
+            If famkey(i) = famkey(i - 1) And k <> 0 And l <> 0 Then
                 mates = mates + 1
             Else
                 If mates > maxmates Then
                     maxmates = mates
-                    famnum = famsize(i - 1)
+                    famnum = famkey(i - 1)
                 End If
                 mates = 1
             End If
@@ -1070,7 +1070,7 @@ found6:
         ' The last run has no following key to close it, so it is checked after the loop.
         If mates > maxmates Then
             maxmates = mates
-            famnum = famsize(PedGlob.nobs)
+            famnum = famkey(PedGlob.nobs)
         End If
         ' famnum is split back into the sire and dam seq numbers to name the family.
         k = Int(famnum / maxint)
@@ -1086,9 +1086,9 @@ found6:
         ' mate. m and n hold the previous key's sire and dam. PedGlob.Limit keeps the seq number
         ' of the sire with the most mates.
         For i = 2 To PedGlob.nobs
-            k = Int(famsize(i) / maxint)
+            k = Int(famkey(i) / maxint)
             If k <> 0 Then ' k corresponds to male sibship
-                l = famsize(i) - maxint * k ' l corresponds to female sibship
+                l = famkey(i) - maxint * k ' l corresponds to female sibship
                 If (k = m) Then
                     If l <> n Then mates = mates + 1
                 Else
@@ -1110,30 +1110,30 @@ found6:
         For i = 1 To PedGlob.nobs
             ' The same count for dams uses the reversed key, dam seq * 100000000 + sire seq,
             ' sorted again.
-            famsize(i) = maxint * PedGlob.seqdam(i) + PedGlob.seqsire(i)
+            famkey(i) = maxint * PedGlob.seqdam(i) + PedGlob.seqsire(i)
         Next i
         PedGlob.Noffset = Int(PedGlob.nobs / 2)
         While PedGlob.Noffset > 0
             PedGlob.Limit = PedGlob.nobs - PedGlob.Noffset
-            PedGlob.Switchh = 1
-            While PedGlob.Switchh <> 0
-                PedGlob.Switchh = 0
+            PedGlob.LastSwap = 1
+            While PedGlob.LastSwap <> 0
+                PedGlob.LastSwap = 0
                 For i = 1 To PedGlob.Limit
-                    If famsize(i) > famsize(i + PedGlob.Noffset) Then
-                        Sort = famsize(i) : famsize(i) = famsize(i + PedGlob.Noffset) : famsize(i + PedGlob.Noffset) = Sort
-                        PedGlob.Switchh = i
+                    If famkey(i) > famkey(i + PedGlob.Noffset) Then
+                        Sort = famkey(i) : famkey(i) = famkey(i + PedGlob.Noffset) : famkey(i + PedGlob.Noffset) = Sort
+                        PedGlob.LastSwap = i
                     End If
                 Next i
-                PedGlob.Limit = PedGlob.Switchh - PedGlob.Noffset
+                PedGlob.Limit = PedGlob.LastSwap - PedGlob.Noffset
             End While
             PedGlob.Noffset = Int(PedGlob.Noffset / 2)
         End While
         j = 0 : mates = 1 : m = 0 : n = 0
         ' Now find maximum number of male mates of females:
         For i = 2 To PedGlob.nobs
-            k = Int(famsize(i) / maxint)
+            k = Int(famkey(i) / maxint)
             If k <> 0 Then
-                l = famsize(i) - maxint * k
+                l = famkey(i) - maxint * k
                 If k = m Then
                     If l <> n Then mates = mates + 1
                 Else
