@@ -175,7 +175,7 @@ Public Class Converge
         Dim i As Integer, Jumps As Integer
         Dim NewK As Single
         Dim Sqerror As Single
-        Dim Step_Renamed As Single
+        Dim StepSize As Single
         Dim Fittemp As Single
         Dim PrevSqerror As Single
 
@@ -191,7 +191,7 @@ Public Class Converge
         '       error versus generation
         NewK = -10 * System.Math.Log(0.5) / 1000 ' Typical convergence rate
         Krate = 0
-        Step_Renamed = 1
+        StepSize = 1
         ExpBender = 0.5 ' Most convergence curves are steep at first then taper off
         ' Track the minimum of the squared error function (what we are minimizing)
         Sqerror = 1.0E+29
@@ -202,9 +202,9 @@ Public Class Converge
             ' When the error rose on the last step, the step reverses and shrinks to a quarter, so
             ' the rate search closes in on a minimum. The first pass never reverses because the
             ' error starts at 1E+29.
-            If Sqerror > PrevSqerror Then Step_Renamed = -Step_Renamed / 4
+            If Sqerror > PrevSqerror Then StepSize = -StepSize / 4
             PrevSqerror = Sqerror
-            Krate = Krate + NewK * Step_Renamed
+            Krate = Krate + NewK * StepSize
             If Krate < 0.001 Then Krate = 0.001
             ' Asymptote is not fitted on its own. For each trial rate it is solved so the curve
             ' passes exactly through the newest point. For a newest gain of 3 at generation 100

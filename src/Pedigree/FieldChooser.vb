@@ -34,16 +34,16 @@ Public Class FieldChooser
 
     Public Sub FillBox()
 
-        Dim I, IL, Toplot As Integer
+        Dim I, IL, NewHeight As Integer
         Dim FieldSpace As Integer = 2
 
         ' Height grows with the field count, e.g. font height 13 and 10 fields give 138 + 10*15 =
         ' 288. The 200 floor is applied last, so it wins over the chart-height cap.
-        Toplot = 138 + NumFields * (Me.Font.Height + FieldSpace)
+        NewHeight = 138 + NumFields * (Me.Font.Height + FieldSpace)
 
-        If Toplot > Pedigree.Height - 50 Then Toplot = Pedigree.Height - 50
-        If Toplot < 200 Then Toplot = 200
-        Me.Height = Toplot
+        If NewHeight > Pedigree.Height - 50 Then NewHeight = Pedigree.Height - 50
+        If NewHeight < 200 Then NewHeight = 200
+        Me.Height = NewHeight
 
 
         MyFieldChooser.clbFields.Items.Clear()
@@ -74,12 +74,12 @@ Public Class FieldChooser
             Beep()
             Exit Sub
         End If
-        NumFieldsShown = CInt(clbFields.CheckedItems.Count)
+        NumFieldsShown = clbFields.CheckedItems.Count
 
         For I = 1 To NumFieldsShown
             ' CheckedIndices come in list order, so fields are shown in list order, not click
             ' order.
-            FieldShown(I) = CInt(clbFields.CheckedIndices(I - 1) + 1)
+            FieldShown(I) = clbFields.CheckedIndices(I - 1) + 1
         Next
         offxy(offx, offy, offyup)
         Normalscale()

@@ -4,7 +4,7 @@ Public Class FieldKey
     Private BitmapKey As Bitmap
     Private GraphKey As Graphics
 
-    Public Sub FieldKey_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+    Public Sub FieldKey_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
         FillKey()
     End Sub
 

@@ -604,7 +604,7 @@ Public Class MateSel
         FileOpen(7, MyOpenFilePath + "OutMatingsDLL.txt", OpenMode.Input, OpenAccess.Read)
         HoldStr = LineInput(7)
         Dim i, di As Integer
-        Dim xxs As Single
+        Dim SireIndex As Single
         Dim errInput As Exception
         Dim notepadProcess As Process
         Try
@@ -613,11 +613,11 @@ Public Class MateSel
                 Input(7, MatingDam(i))
                 Input(7, di)
                 Input(7, di)
-                Input(7, xxs)
+                Input(7, SireIndex)
                 Input(7, MatingIndex(i))
                 ' The stored index is the mean of the two index values. For example, 1.2 and 1.6
                 ' give 1.4.
-                MatingIndex(i) = (MatingIndex(i) + xxs) / 2
+                MatingIndex(i) = (MatingIndex(i) + SireIndex) / 2
                 Input(7, MatingF(i))
             Next
         Catch errInput
@@ -637,8 +637,8 @@ Public Class MateSel
             Dim errProcess As Exception
             Try
                 notepadProcess = New Process
-                notepadProcess.StartInfo.CreateNoWindow = CType(False, Boolean)
-                notepadProcess.StartInfo.UseShellExecute = CType(False, Boolean)
+                notepadProcess.StartInfo.CreateNoWindow = False
+                notepadProcess.StartInfo.UseShellExecute = False
                 notepadProcess.StartInfo.FileName = "notepad.exe"
                 notepadProcess.StartInfo.Arguments = """" + MyOpenFilePath + "OutMatings.txt"""
                 notepadProcess.Start()
@@ -847,7 +847,7 @@ Public Class MateSel
         Else
             xmin = 0
         End If
-        xmax = CType(AllGenH(HistLen), Single)
+        xmax = AllGenH(HistLen)
         ymin = 0 ' Now plot on high F graph
         ' The plot height shrinks when current F falls well below the past peak. For example, a
         ' peak of 0.4 with Fmax = 0.1 is reset to 0.2, then capped at 5 × mean F. A mean of 0.03

@@ -355,21 +355,21 @@ Public Class PedColour
     ''' </summary>
     Private Sub CreateXMLFile()
         If Not IO.File.Exists(_xmlFile) Then
-            Dim xmldoc As New XmlDocument
+            Dim newDoc As New XmlDocument
             Dim xroot, xscreen, xprinter, x1, x2, x3, x4, x5, x6, x7, x8 As XmlElement
-            xroot = xmldoc.CreateElement("colours")
-            xscreen = xmldoc.CreateElement("screen")
-            xprinter = xmldoc.CreateElement("printer")
+            xroot = newDoc.CreateElement("colours")
+            xscreen = newDoc.CreateElement("screen")
+            xprinter = newDoc.CreateElement("printer")
             xroot.AppendChild(xscreen)
             xroot.AppendChild(xprinter)
-            x1 = xmldoc.CreateElement("male")
-            x2 = xmldoc.CreateElement("female")
-            x3 = xmldoc.CreateElement("self")
-            x4 = xmldoc.CreateElement("text")
-            x5 = xmldoc.CreateElement("bg")
-            x6 = xmldoc.CreateElement("dotm")
-            x7 = xmldoc.CreateElement("dotf")
-            x8 = xmldoc.CreateElement("dotmf")
+            x1 = newDoc.CreateElement("male")
+            x2 = newDoc.CreateElement("female")
+            x3 = newDoc.CreateElement("self")
+            x4 = newDoc.CreateElement("text")
+            x5 = newDoc.CreateElement("bg")
+            x6 = newDoc.CreateElement("dotm")
+            x7 = newDoc.CreateElement("dotf")
+            x8 = newDoc.CreateElement("dotmf")
 
             xscreen.AppendChild(x1)
             xscreen.AppendChild(x2)
@@ -391,8 +391,8 @@ Public Class PedColour
             xprinter.AppendChild(x7.Clone)
             xprinter.AppendChild(x8.Clone)
 
-            xmldoc.AppendChild(xroot)
-            xmldoc.Save(_xmlFile)
+            newDoc.AppendChild(xroot)
+            newDoc.Save(_xmlFile)
             _xmlDoc = Nothing
 
         End If

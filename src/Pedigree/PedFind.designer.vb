@@ -29,7 +29,7 @@ Partial Class PedFind
         Me.gbWhere = New System.Windows.Forms.GroupBox()
         Me.gbWhat = New System.Windows.Forms.GroupBox()
         Me.cbPartial = New System.Windows.Forms.CheckBox()
-        Me.tbMatchCase = New System.Windows.Forms.CheckBox()
+        Me.cbMatchCase = New System.Windows.Forms.CheckBox()
         Me.lbTo = New System.Windows.Forms.Label()
         Me.tbTo = New System.Windows.Forms.TextBox()
         Me.tbFrom = New System.Windows.Forms.TextBox()
@@ -105,7 +105,7 @@ Partial Class PedFind
         Me.gbWhat.BackColor = System.Drawing.SystemColors.Control
         Me.gbWhat.Controls.Add(Me.cbPartial)
         Me.gbWhat.Controls.Add(Me.btExit)
-        Me.gbWhat.Controls.Add(Me.tbMatchCase)
+        Me.gbWhat.Controls.Add(Me.cbMatchCase)
         Me.gbWhat.Controls.Add(Me.btStop)
         Me.gbWhat.Controls.Add(Me.lbTo)
         Me.gbWhat.Controls.Add(Me.btStart)
@@ -132,15 +132,15 @@ Partial Class PedFind
         Me.cbPartial.Text = "Accept partial match"
         Me.cbPartial.UseVisualStyleBackColor = True
         '
-        'tbMatchCase
+        'cbMatchCase
         '
-        Me.tbMatchCase.AutoSize = True
-        Me.tbMatchCase.Location = New System.Drawing.Point(20, 164)
-        Me.tbMatchCase.Name = "tbMatchCase"
-        Me.tbMatchCase.Size = New System.Drawing.Size(82, 17)
-        Me.tbMatchCase.TabIndex = 3
-        Me.tbMatchCase.Text = "Match case"
-        Me.tbMatchCase.UseVisualStyleBackColor = True
+        Me.cbMatchCase.AutoSize = True
+        Me.cbMatchCase.Location = New System.Drawing.Point(20, 164)
+        Me.cbMatchCase.Name = "cbMatchCase"
+        Me.cbMatchCase.Size = New System.Drawing.Size(82, 17)
+        Me.cbMatchCase.TabIndex = 3
+        Me.cbMatchCase.Text = "Match case"
+        Me.cbMatchCase.UseVisualStyleBackColor = True
         '
         'lbTo
         '
@@ -336,7 +336,7 @@ Partial Class PedFind
     Friend WithEvents btStart As System.Windows.Forms.Button
     Friend WithEvents btExit As System.Windows.Forms.Button
     Friend WithEvents gbResults As System.Windows.Forms.GroupBox
-    Friend WithEvents tbMatchCase As System.Windows.Forms.CheckBox
+    Friend WithEvents cbMatchCase As System.Windows.Forms.CheckBox
     Friend WithEvents cbPartial As System.Windows.Forms.CheckBox
     Friend WithEvents btStop As System.Windows.Forms.Button
     Friend WithEvents clbResults As System.Windows.Forms.CheckedListBox

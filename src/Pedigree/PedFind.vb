@@ -93,7 +93,7 @@ Public Class PedFind
         nHits = 0
 
         ' Get what picked by user for search
-        If tbMatchCase.Checked Then
+        If cbMatchCase.Checked Then
             SearchString = tbFindSingle.Text
         Else
             ' Only the search text is lowercased here; record values are lowercased at each
@@ -111,7 +111,7 @@ Public Class PedFind
                 If DataType(field) = "A" Then
 
                     ' Text case
-                    If tbMatchCase.Checked Then
+                    If cbMatchCase.Checked Then
 
                         ' Match case
 
@@ -188,7 +188,7 @@ Public Class PedFind
         nHits = 0
 
         ' Get the boundary values
-        If tbMatchCase.Checked Then
+        If cbMatchCase.Checked Then
             StartString = tbFrom.Text
             EndString = tbTo.Text
         Else
@@ -204,7 +204,7 @@ Public Class PedFind
 
                     ' Text case
 
-                    If tbMatchCase.Checked Then
+                    If cbMatchCase.Checked Then
 
                         ' Match case
 

@@ -26,7 +26,7 @@ Partial Class PedStats
     Private Sub InitializeComponent()
         Me.lbStats = New System.Windows.Forms.ListBox
         Me.btOK = New System.Windows.Forms.Button
-        Me.lbCopyCliboard = New System.Windows.Forms.Button
+        Me.btCopyClipboard = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'lbStats
@@ -53,22 +53,22 @@ Partial Class PedStats
         Me.btOK.Text = "OK"
         Me.btOK.UseVisualStyleBackColor = True
         '
-        'lbCopyCliboard
+        'btCopyClipboard
         '
-        Me.lbCopyCliboard.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.lbCopyCliboard.Location = New System.Drawing.Point(12, 462)
-        Me.lbCopyCliboard.Name = "lbCopyCliboard"
-        Me.lbCopyCliboard.Size = New System.Drawing.Size(155, 22)
-        Me.lbCopyCliboard.TabIndex = 2
-        Me.lbCopyCliboard.Text = "Copy Statistics to Clipboard"
-        Me.lbCopyCliboard.UseVisualStyleBackColor = True
+        Me.btCopyClipboard.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btCopyClipboard.Location = New System.Drawing.Point(12, 462)
+        Me.btCopyClipboard.Name = "btCopyClipboard"
+        Me.btCopyClipboard.Size = New System.Drawing.Size(155, 22)
+        Me.btCopyClipboard.TabIndex = 2
+        Me.btCopyClipboard.Text = "Copy Statistics to Clipboard"
+        Me.btCopyClipboard.UseVisualStyleBackColor = True
         '
         'PedStats
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(602, 494)
-        Me.Controls.Add(Me.lbCopyCliboard)
+        Me.Controls.Add(Me.btCopyClipboard)
         Me.Controls.Add(Me.btOK)
         Me.Controls.Add(Me.lbStats)
         Me.Name = "PedStats"
@@ -78,6 +78,6 @@ Partial Class PedStats
     End Sub
     Friend WithEvents lbStats As System.Windows.Forms.ListBox
     Friend WithEvents btOK As System.Windows.Forms.Button
-    Friend WithEvents lbCopyCliboard As System.Windows.Forms.Button
+    Friend WithEvents btCopyClipboard As System.Windows.Forms.Button
 End Class
 End Namespace

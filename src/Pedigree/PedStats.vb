@@ -5,7 +5,7 @@ Public Class PedStats
         Me.Hide()
     End Sub
 
-    Private Sub lbCopyCliboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbCopyCliboard.Click
+    Private Sub btCopyClipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCopyClipboard.Click
         ' HoldStr is declared outside this form, so it is cleared before each copy.
         HoldStr = ""
 

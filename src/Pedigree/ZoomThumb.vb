@@ -85,12 +85,9 @@ Public Class ZoomThumb
         ' DrawImage scales the bitmap into the parallelogram given by the upper-left, upper-right
         ' and lower-left corners.
         Dim DestinationArray(2) As Point       'destination parellelogram
-        Dim DestP1 As New Point(0, 0)            'destination parellelogram 
-        Dim DestP2 As New Point(Me.Width - 5, 0) '
-        Dim DestP3 As New Point(0, Me.Height - 3) '
-        DestinationArray(0) = DestP1                'upper-left
-        DestinationArray(1) = DestP2                'upper-right
-        DestinationArray(2) = DestP3                'lower-left
+        DestinationArray(0) = New Point(0, 0)                'upper-left
+        DestinationArray(1) = New Point(Me.Width - 5, 0)     'upper-right
+        DestinationArray(2) = New Point(0, Me.Height - 3)    'lower-left
 
         e.Graphics.DrawImage(BitmapThumb, DestinationArray)
     End Sub

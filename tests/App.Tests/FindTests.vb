@@ -14,7 +14,7 @@ Public Class FindTests
                 f.clbFields.SetItemChecked(i, FieldName(i + 1) = field)
             Next
             f.cbPartial.Checked = part
-            f.tbMatchCase.Checked = matchCase
+            f.cbMatchCase.Checked = matchCase
             If upTo Is Nothing Then
                 f.tbFindSingle.Text = value
                 f.SearchOne()
