@@ -810,7 +810,7 @@ Module PedGlob
     End Sub
     Public Sub FillProgeny()
         Dim i As Integer
-        Dim temp, N, k, hold As Long
+        Dim keybase, N, k, hold As Long
         Dim nextra() As Long
         ReDim nprog(nobs)
         ReDim sex(nobs)
@@ -861,16 +861,16 @@ Module PedGlob
 
         N = nobs + nobs
         ReDim nextra(N)
-        ' temp is the power of ten just above nobs, so a key temp*parent + child can be split back
-        ' into parent and child. With nobs=350, temp is 1000, and sire 12 with child 7 gives the
-        ' key 12007.
-        temp = 10 ^ (1 + Int(Math.Log((nobs) + 0.1) / Math.Log(10)))
+        ' keybase is the power of ten just above nobs, so a key keybase*parent + child can be split
+        ' back into parent and child. With nobs=350, keybase is 1000, and sire 12 with child 7 gives
+        ' the key 12007.
+        keybase = 10 ^ (1 + Int(Math.Log((nobs) + 0.1) / Math.Log(10)))
         For i = 1 To nobs
             ' Slots 1..nobs hold sire keys and nobs+1..2*nobs hold dam keys. An unknown parent (0)
-            ' gives a key equal to the child index, which is below temp, so the decode loop below
-            ' skips it.
-            nextra(i) = temp * seqsire(i) + i
-            nextra(nobs + i) = temp * seqdam(i) + i
+            ' gives a key equal to the child index, which is below keybase, so the decode loop
+            ' below skips it.
+            nextra(i) = keybase * seqsire(i) + i
+            nextra(nobs + i) = keybase * seqdam(i) + i
         Next i
         ' Shell sort with a halving gap. After each pass Limit shrinks to the last swap position,
         ' and a pass with no swap ends that gap. The sort groups each parent's keys together, with
@@ -902,25 +902,25 @@ Module PedGlob
         For i = 1 To N - 1
             ' Decoding writes back into nextra in place. k never passes i, so no key is
             ' overwritten before it is read.
-            If nextra(i) > temp Then
+            If nextra(i) > keybase Then
                 ' Equal neighbouring keys occur when sire and dam are the same individual. Only
                 ' the later copy is kept, which matches nprog counting such a parent once.
                 If Not nextra(i) = nextra(i + 1) Then
                     k = k + 1
-                    ' With temp=1000, the key 12007 gives child 7 here and parent 12 on the next
+                    ' With keybase=1000, the key 12007 gives child 7 here and parent 12 on the next
                     ' line.
-                    progeny(k) = nextra(i) - temp * Int(nextra(i) / temp)
-                    nextra(k) = Int(nextra(i) / temp)
+                    progeny(k) = nextra(i) - keybase * Int(nextra(i) / keybase)
+                    nextra(k) = Int(nextra(i) / keybase)
                 End If
             End If
         Next i
 
         'Last element
         i = N
-        If nextra(i) > temp Then
+        If nextra(i) > keybase Then
             k = k + 1
-            progeny(k) = nextra(i) - temp * Int(nextra(i) / temp)
-            nextra(k) = Int(nextra(i) / temp)
+            progeny(k) = nextra(i) - keybase * Int(nextra(i) / keybase)
+            nextra(k) = Int(nextra(i) / keybase)
         End If
 
         'Find progpoint(i)
