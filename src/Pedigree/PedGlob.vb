@@ -770,7 +770,8 @@ Module PedGlob
         ' The proband's ID is taken before renumbering and used afterward to find it again.
         ProbandID = ID(Proband)
         newi = 0
-        ' newindex maps old index to new index. Parents that are not kept map to 0 and become unknown.
+        ' newindex maps old index to new index. Parents that are not kept map to 0 and become
+        ' unknown.
         newindex(0) = 0
         For i = 1 To nobs
             If ReloadFlag(i) = 1 Then
