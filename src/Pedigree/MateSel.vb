@@ -592,8 +592,9 @@ Public Class MateSel
         AccessConsole()
         MateSelRunning = False
         Application.DoEvents()
-        ' In auto-run mode the whole process ends here.
-        If AutoRunMateSel = 1 Then End
+        ' In auto-run mode the whole process ends here: the main window is disposed on its own
+        ' thread (the default instance of this one would be a new window), and its Disposed ends.
+        If AutoRunMateSel = 1 Then Me.Invoke(New MethodInvoker(Sub() Pedigree.Dispose()))
         CloseConverge = False
         Converge.KeepOpen()
     End Sub
@@ -713,7 +714,10 @@ Public Class MateSel
         ElseIf ReactionType = " matings:" Then
             Matings = CType(Val(Mid(HoldStr, 12, 8)), Integer)
             AccessTextbox()
-            If Grouping = 0 Then MsgBox("Warning: Due to low number of candidates, setting Matings to " + Str(Matings))
+            ' The warning is shown on the screen's thread, so it never stands beside a box of that
+            ' thread as a second modal loop, and the run waits for its OK. It is posted: Invoke would
+            ' run it here while the screen's Load, which starts an auto-run, has not yet returned.
+            If Grouping = 0 Then Me.EndInvoke(Me.BeginInvoke(New MethodInvoker(Sub() MsgBox("Warning: Due to low number of candidates, setting Matings to " + Str(Matings)))))
 
         ElseIf ReactionType = "plotfront" Then ' Plot a point on the Frontier
             ' Frontier points use columns 12-17 for the point number, 18-23 for the point count,

@@ -481,7 +481,9 @@ L0:
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        End
+        ' Disposing the window disposes its controls, then Pedigree_Disposed ends the program. A
+        ' control left to the finalizer at the End fails under Mono, as GDI+ is gone by then.
+        Me.Dispose()
     End Sub
 
 

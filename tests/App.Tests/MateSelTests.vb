@@ -6,16 +6,17 @@ Imports Pedigree.PedGlob
 Public Class MateSelTests
 
     ''' <summary>
-    ''' Runs mate selection on the example through the screen's own Run, for 4 matings and 30
-    ''' generations, and waits until the console says the run is completed; whileShown runs
-    ''' then. The screen is closed, its working files deleted, and its console lines returned.
+    ''' Runs mate selection on the example through the screen's own Run, for 4 matings (or those
+    ''' given) and 30 generations, and waits until the console says the run is completed;
+    ''' whileShown runs then. The screen is closed, its working files deleted, and its console
+    ''' lines returned.
     ''' </summary>
-    Private Shared Function Run(ByVal trackConvergence As Boolean, Optional ByVal whileShown As Action = Nothing) As String()
+    Private Shared Function Run(ByVal trackConvergence As Boolean, Optional ByVal whileShown As Action = Nothing, Optional ByVal matings As String = "4") As String()
         LoadTests.LoadPedigree("sheep.ped")
         MyOpenFilePath = MyPath & Path.DirectorySeparatorChar ' the folder of OutMatingsDLL.txt
         Dim screen As New MateSel
         screen.Show()
-        ParaTBarray.SetText(9, "4") ' Matings: fewer than the 5 candidate dams
+        ParaTBarray.SetText(9, matings) ' Matings: 4 is fewer than the 5 candidate dams
         For Each i As Integer In {12, 13, 14, 17, 18, 19} ' frontier, convergence and maximum generations
             ParaTBarray.SetText(i, "30")
         Next
@@ -53,6 +54,30 @@ Public Class MateSelTests
             Assert.DoesNotContain(ID(MatingDam(i)), dams)
             dams.Add(ID(MatingDam(i)))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' Asked for more matings than there are candidate dams, the run makes one per dam and warns
+    ''' on the screen's own thread, never as a box of the run's thread beside one of the screen's.
+    ''' </summary>
+    <Fact>
+    Public Sub LowCandidatesWarningComesOnTheScreensThread()
+        Dim boxes, boxesOfTheRunThread As Integer
+        Dim timer As New Windows.Forms.Timer With {.Interval = 200}
+        AddHandler timer.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           boxes += 1
+                                           If f.InvokeRequired Then boxesOfTheRunThread += 1
+                                           f.Close()
+                                       End If
+                                   Next
+                               End Sub
+        timer.Start()
+        Assert.Contains("MateSel run completed", Run(False, matings:="50"))
+        timer.Dispose()
+        Assert.Equal(5, Matings)
+        Assert.Equal({1, 0}, {boxes, boxesOfTheRunThread})
     End Sub
 
     ''' <summary>
