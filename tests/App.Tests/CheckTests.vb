@@ -3,12 +3,13 @@ Imports Pedigree.PedGlob
 
 Public Class CheckTests
 
-    ''' <summary>Runs action, closing each message box that it shows.</summary>
-    Friend Shared Sub CloseMessageBoxes(ByVal action As Action)
+    ''' <summary>Runs action, closing each message box that it shows, after seen (if given) has seen it.</summary>
+    Friend Shared Sub CloseMessageBoxes(ByVal action As Action, Optional ByVal seen As Action(Of Form) = Nothing)
         Dim timer As New Timer With {.Interval = 200}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
                                        If f.GetType().Name = "MessageBoxForm" Then
+                                           If seen IsNot Nothing Then seen(f)
                                            f.Close()
                                        End If
                                    Next

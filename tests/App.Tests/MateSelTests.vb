@@ -62,22 +62,12 @@ Public Class MateSelTests
     ''' </summary>
     <Fact>
     Public Sub LowCandidatesWarningComesOnTheScreensThread()
-        Dim boxes, boxesOfTheRunThread As Integer
-        Dim timer As New Windows.Forms.Timer With {.Interval = 200}
-        AddHandler timer.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.GetType().Name = "MessageBoxForm" Then
-                                           boxes += 1
-                                           If f.InvokeRequired Then boxesOfTheRunThread += 1
-                                           f.Close()
-                                       End If
-                                   Next
-                               End Sub
-        timer.Start()
-        Assert.Contains("MateSel run completed", Run(False, matings:="50"))
-        timer.Dispose()
+        Dim console As String() = Nothing
+        Dim boxOfTheRunThread As New List(Of Boolean)
+        CheckTests.CloseMessageBoxes(Sub() console = Run(False, matings:="50"), Sub(box) boxOfTheRunThread.Add(box.InvokeRequired))
+        Assert.Contains("MateSel run completed", console)
         Assert.Equal(5, Matings)
-        Assert.Equal({1, 0}, {boxes, boxesOfTheRunThread})
+        Assert.Equal({False}, boxOfTheRunThread) ' one box, of the screen's thread
     End Sub
 
     ''' <summary>
